@@ -1,0 +1,4 @@
+Partial Class ParaMESH_Classic
+    Inherits System.Windows.Forms.Form
+
+End Class
