@@ -14,8 +14,8 @@ Public Class Verify
     Public Sub QuickFix(ByRef Obj_Error As Dictionary(Of String, String), ByRef Obj_NewValue As Dictionary(Of String, String), ByVal Obj_Key As String, ByRef Obj_ModValues As Dictionary(Of String, String), ByVal Obj_Value As Dictionary(Of String, String), ByRef Obj_ShowWarn As Dictionary(Of String, Boolean), ByVal Obj_DefaultValue As String, ByVal Obj_GRU As Integer, ByVal Obj_Bound As Integer)
         Dim File_ID As String = ""
         ' Rebuilds the file part of the key so BuildKey can address sibling fields in the same
-        ' file. For example, "mesh_3[3;SIM_STARTYEAR]" gives "mesh_3[3" plus "]", which is
-        ' "mesh_3[3]". Without ";" File_ID stays empty, and any case that calls BuildKey would
+        ' file. For example, "mesh_2[3;SIM_STARTYEAR]" gives "mesh_2[3" plus "]", which is
+        ' "mesh_2[3]". Without ";" File_ID stays empty, and any case that calls BuildKey would
         ' then throw. Only the cases that never build keys can handle such a key.
         If Obj_Key.Contains(";") Then
             File_ID = Obj_Key.Substring(0, Obj_Key.IndexOf(";")) & "]"
@@ -322,7 +322,7 @@ Public Class Verify
                 Dim Sum_FCAN_Temp As Dictionary(Of String, String) = New Dictionary(Of String, String)
                 For Each Temp_Key As String In Obj_Value.Keys
                     ' Matches every canopy fraction of this GRU in this file by its prefix, for
-                    ' example "mesh_3[4;FCAN[2:". The "[" before the GRU number and the ":" after
+                    ' example "mesh_2[4;FCAN[2:". The "[" before the GRU number and the ":" after
                     ' it stop GRU 2 from also matching 12 or 21.
                     If Temp_Key.Contains(File_ID.Substring(0, File_ID.Length - 1) & ";FCAN[" & Obj_GRU.ToString & ":") = True Then
                         If Obj_Error.ContainsKey(Temp_Key) Then
@@ -489,23 +489,23 @@ Public Class Verify
                     End If
                 End If
             Case "MetStartYear"
-                ' The simulation years are always read from "mesh_3[3]", whichever file this key
+                ' The simulation years are always read from "mesh_2[3]", whichever file this key
                 ' came from.
-                If Obj_Error.ContainsKey(BuildKey("mesh_3[3]", "SIM_STARTYEAR")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[3]", "SIM_STOPYEAR")) Then
+                If Obj_Error.ContainsKey(BuildKey("mesh_2[3]", "SIM_STARTYEAR")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[3]", "SIM_STOPYEAR")) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR"))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR"))) Then
                     Exit Select
-                ElseIf Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))) = 0 And Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR"))) = 0 Then
+                ElseIf Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))) = 0 And Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR"))) = 0 Then
                     Exit Select
-                ElseIf Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) < Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))) Or Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) > Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR"))) Then
-                    Obj_Error.Item(Obj_Key) = "The value {" & Obj_ModValues.Item(Obj_Key) & "} must be greater than or equal to the simulation start date {" & Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR")) & "} and less than or equal to simulation stop date {" & Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR")) & "}."
-                    Obj_NewValue.Item(Obj_Key) = Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))
-                    Obj_Error.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR")) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                    Obj_NewValue.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR")) = Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))
-                    Obj_ModValues.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR")) = Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STARTYEAR"))
-                    Obj_Error.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR")) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                    Obj_NewValue.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR")) = Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR"))
-                    Obj_ModValues.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR")) = Obj_Value.Item(BuildKey("mesh_3[3]", "SIM_STOPYEAR"))
+                ElseIf Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) < Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))) Or Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) > Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR"))) Then
+                    Obj_Error.Item(Obj_Key) = "The value {" & Obj_ModValues.Item(Obj_Key) & "} must be greater than or equal to the simulation start date {" & Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR")) & "} and less than or equal to simulation stop date {" & Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR")) & "}."
+                    Obj_NewValue.Item(Obj_Key) = Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))
+                    Obj_Error.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR")) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                    Obj_NewValue.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR")) = Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))
+                    Obj_ModValues.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR")) = Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STARTYEAR"))
+                    Obj_Error.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR")) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                    Obj_NewValue.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR")) = Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR"))
+                    Obj_ModValues.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR")) = Obj_Value.Item(BuildKey("mesh_2[3]", "SIM_STOPYEAR"))
                 End If
             Case "LAMX"
                 ' Compares against LAMN of the same GRU and canopy index, whose key has the form
@@ -674,11 +674,11 @@ Public Class Verify
                     Obj_ModValues.Item(BuildKey(File_ID, "SIM_STOPYEAR")) = Obj_Value.Item(BuildKey(File_ID, "SIM_STOPYEAR"))
                 End If
             Case "SOIL_DEPTH1"
-                ' The layer sum is compared with SDEP[1] in "mesh_3[4]", whose key is
-                ' "mesh_3[4;SDEP[1]]", whichever file this key came from.
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                ' The layer sum is compared with SDEP[1] in "mesh_2[4]", whose key is
+                ' "mesh_2[4;SDEP[1]]", whichever file this key came from.
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' This layer's value from Obj_ModValues plus the file values of the other five
@@ -688,182 +688,182 @@ Public Class Verify
                     ' referenced. The suggestion is negative when the other five alone exceed
                     ' SDEP.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
             Case "SOIL_DEPTH2"
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 2 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
             Case "SOIL_DEPTH3"
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 3 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
             Case "SOIL_DEPTH4"
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 4 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
             Case "SOIL_DEPTH5"
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH6")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 5 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH6")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6"))
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
             Case "SOIL_DEPTH6"
-                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey("mesh_3[4]", "SDEP", 1)) Then
+                If Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH1")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH2")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH3")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH4")) Or Obj_Error.ContainsKey(BuildKey(File_ID, "SOIL_DEPTH5")) Or Obj_Error.ContainsKey(BuildKey("mesh_2[4]", "SDEP", 1)) Then
                     Exit Select
-                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
+                ElseIf Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) Or Not IsNumeric(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) Or Not IsNumeric(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                     Exit Select
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 6 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) Then
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH3")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH4")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))
-                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
+                        Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH5")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))
-                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1)) & "}"
-                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5")))).ToString
-                        Obj_Error.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
-                        Obj_NewValue.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
-                        Obj_ModValues.Item(BuildKey("mesh_3[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_3[4]", "SDEP", 1))
+                        Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
+                        Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5")))).ToString
+                        Obj_Error.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = "This value may not be erroneous.  It has been referenced by another parameter value to help correct an error."
+                        Obj_NewValue.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
+                        Obj_ModValues.Item(BuildKey("mesh_2[4]", "SDEP", 1)) = Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))
                     End If
                 End If
         End Select
@@ -884,9 +884,9 @@ Public Class Verify
 
     ''' <summary>
     ''' Builds a dictionary key by inserting ";" and Obj_ID before the last character of File_ID,
-    ''' which must end in "]". For example, BuildKey("mesh_3[4]", "SDEP", 1) first gives
-    ''' "mesh_3[4;SDEP]" and then "mesh_3[4;SDEP[1]]". With GRU 2 and bound 1, "LAMN" gives
-    ''' "mesh_3[4;LAMN[2:1]]". An empty File_ID makes Insert at index -1 throw
+    ''' which must end in "]". For example, BuildKey("mesh_2[4]", "SDEP", 1) first gives
+    ''' "mesh_2[4;SDEP]" and then "mesh_2[4;SDEP[1]]". With GRU 2 and bound 1, "LAMN" gives
+    ''' "mesh_2[4;LAMN[2:1]]". An empty File_ID makes Insert at index -1 throw
     ''' ArgumentOutOfRangeException.
     ''' </summary>
     Public Function BuildKey(ByVal File_ID As String, ByVal Obj_ID As String, Optional ByVal Obj_GRU As Integer = -1, Optional ByVal Obj_Bound As Integer = -1) As String
@@ -902,7 +902,7 @@ Public Class Verify
     End Function
     ''' <summary>
     ''' Reverses BuildKey by returning the text between the first ";" and the last "]". For example,
-    ''' "mesh_3[4;LAMN[2:1]]" gives "LAMN[2:1]". A key that lacks either character is returned
+    ''' "mesh_2[4;LAMN[2:1]]" gives "LAMN[2:1]". A key that lacks either character is returned
     ''' unchanged.
     ''' </summary>
     Public Function ReturnKey(ByVal File_ID As String, ByRef Obj_ID As String) As String

@@ -218,7 +218,7 @@ Partial Public Class ParaMESH_Classic
         Else
             Using Choice As New ParaMESH_Choose
                 With Choice
-                    .Box_Message.Text = ParaMESH_IO.Message.List("00D05")
+                    .Box_Message.Text = Message.List("00D05")
                     .Box_Choose.Items.AddRange(ChoiceList.ToArray)
                     .Opt_Save.Visible = False
                     .Height = .Height - 15
@@ -278,7 +278,7 @@ Partial Public Class ParaMESH_Classic
         If ChoiceList.Count > 0 Then
             Dim Choice As New ParaMESH_Choose
             With Choice
-                .Box_Message.Text = ParaMESH_IO.Message.List("00D06")
+                .Box_Message.Text = Message.List("00D06")
                 .Box_Choose.Items.AddRange(ChoiceList.ToArray)
                 .Opt_Save.Visible = False
                 .Height = .Height - 15

@@ -435,9 +435,11 @@ Module ParaMESH_Instructions
                         Obj_Form.Name = .Insert(.Length - 1, "X")
                     End If
                 End With
-                .ShowDialog()
+                ' Add and Remove close the list with Retry and the fields to list again.
+                If .ShowDialog() = DialogResult.Retry Then Obj_Field = .Fields Else Obj_Field = Nothing
             End With
         End Using
+        If Not IsNothing(Obj_Field) Then LoadFields(Field_ID, Obj_Field, Compact) : Exit Sub
         SetFocus()
     End Sub
 #End Region

@@ -62,7 +62,8 @@ Public Class Verify_Range
     'When user selects a parameter in the listbox, show details on that parameter at the bottom of the form
     Private Sub Arr_CheckList_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Arr_CheckList.SelectionChanged
         ' With details off, the labels are not refreshed, so they keep the last selection's text.
-        If Ext_Details.Checked = False Then Exit Sub
+        ' The grid also raises this event while it is first shown, before any row is current.
+        If Ext_Details.Checked = False Or IsNothing(Arr_CheckList.CurrentRow) Then Exit Sub
         Dim ParameterID As String = ""
         Dim BoxText As String
         With Arr_CheckList

@@ -1,0 +1,58 @@
+''' <summary>
+''' Every test runs in a copy of the runnable folder (out/), made once, as the program runs from
+''' the folder that holds ParaMESH_IO.dll, ParaMESH_IO.txt and mesh_2. The stores are shared, so
+''' the tests run one at a time.
+''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+Module Runnable
+    Private Folder As String = ""
+
+    ''' <summary>
+    ''' Starts the program's stores as MyApplication_Startup does, without its dialogs: the
+    ''' configuration, the mesh_2 environment and the definitions from the plug-ins. The message
+    ''' texts are dropped afterwards so that CallWarning and CallYesNo show nothing.
+    ''' </summary>
+    Public Sub Start(Optional ByVal KeepMessages As Boolean = False)
+        If Folder = "" Then
+            Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
+            Do Until IO.File.Exists(Path.Combine(Source, "out", "ParaMESH.exe"))
+                Source = Path.GetDirectoryName(Source.TrimEnd("/"c))
+            Loop
+            Source = Path.Combine(Source, "out")
+            Folder = Path.Combine(Path.GetTempPath(), "ParaMESH.Tests." & Process.GetCurrentProcess().Id)
+            For Each Item As String In Directory.GetFiles(Source, "*", SearchOption.AllDirectories)
+                Dim Target As String = Folder & Item.Substring(Source.Length)
+                Directory.CreateDirectory(Path.GetDirectoryName(Target))
+                IO.File.Copy(Item, Target, True)
+            Next
+        End If
+        Directory.SetCurrentDirectory(Folder)
+        File.Clear()
+        ParaMESH_IO.Configuration.Start()
+        ParaMESH_IO.Configuration.LoadEnvironments()
+        Setting.EnvironmentID = "mesh_2"
+        ParaMESH_IO.Configuration.StartDefinitions()
+        If Not KeepMessages Then Message.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the files of a working directory as the READ job of ParaMESH_Wait does.
+    ''' </summary>
+    Public Sub Read(ByVal Folder As String)
+        Setting.Directory = Folder
+        File.Field.Clear()
+        For Each Name As String In File.Keys
+            ParaMESH_IO.Configuration.LoadDefault(Name)
+            ParaMESH_IO.Files.DLL.Read(Name)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A new empty working directory.
+    ''' </summary>
+    Public Function NewDirectory() As String
+        Dim Result As String = Path.Combine(Path.GetTempPath(), "ParaMESH.Tests." & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Result)
+        Return Result
+    End Function
+End Module

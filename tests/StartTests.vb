@@ -1,0 +1,38 @@
+''' <summary>
+''' Job 1, the start: the configuration read, the definitions from the plug-ins and the sample read
+''' into the stores, as MyApplication_Startup and CopySample run them.
+''' </summary>
+Public Class StartTests
+    <Fact>
+    Public Sub ConfigurationDefinesTheEnvironmentItsFilesAndTheMessages()
+        Runnable.Start(KeepMessages:=True)
+        Assert.Equal("MESH", Environment.Name("mesh_2"))
+        Assert.Equal("MESH_parameters_CLASS.ini", File.Name("mesh_2[4]"))
+        Assert.Equal("mesh_2[2]", File.IndexOfKey("mesh_2", "MESH_parameters_hydrology.ini"))
+        Assert.Equal("DLL", File.Format("mesh_2[3]"))
+        Assert.True(IO.File.Exists(Environment.Verify("mesh_2")))
+        Assert.True(Message.ContainsKey("00B18"))
+        Assert.NotEqual("PLEASE WAIT...", Message.List("00D02").ToUpper)
+    End Sub
+
+    <Fact>
+    Public Sub DefinitionsComeFromEachPlugIn()
+        Runnable.Start()
+        Assert.Equal("Degrees Latitude", File.Parameter.Name("mesh_2[4;DEGLAT]"))
+        Assert.Equal("-90:90", File.Parameter.Range("mesh_2[4;DEGLAT]"))
+        Assert.True(File.Parameter.ContainsKey("mesh_2[2;WF_R2]"))
+        Assert.True(File.Parameter.ContainsKey("mesh_2[3;SIM_STARTYEAR]"))
+        Assert.True(File.Parameter.ContainsKey("mesh_2[5;SOIL_DEPTH1]"))
+    End Sub
+
+    <Fact>
+    Public Sub SampleIsReadIntoTheStores()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Assert.Equal("Sample Basin", File.Field.Value("mesh_2[4;TITLE]"))
+        Assert.Equal("Forest", File.Field.Value("mesh_2[4;GRU[2]]"))
+        Assert.Equal("0.1", File.Field.Value("mesh_2[2;DEPEN_1[2]]"))
+        Assert.Equal("2002", File.Field.Value("mesh_2[3;SIM_STOPYEAR]"))
+        Assert.Equal("0.25", File.Field.Value("mesh_2[5;SOIL_DEPTH2]"))
+    End Sub
+End Class
