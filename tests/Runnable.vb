@@ -56,3 +56,24 @@ Module Runnable
         Return Result
     End Function
 End Module
+
+''' <summary>
+''' Answers the next modal dialog of type T as a user would: a timer on the test's thread ticks
+''' inside the dialog's own message loop, finds the dialog and runs the answer on it.
+''' </summary>
+Module Dialogs
+    Public Sub OnDialog(Of T As Form)(ByVal Answer As Action(Of T))
+        Dim Clock As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Clock.Tick,
+            Sub()
+                For Each Open As Form In Application.OpenForms
+                    If TypeOf Open Is T AndAlso Open.Visible Then
+                        Clock.Stop()
+                        Answer(CType(Open, T))
+                        Exit For
+                    End If
+                Next
+            End Sub
+        Clock.Start()
+    End Sub
+End Module

@@ -85,9 +85,9 @@ Public Class ParaMESH_Wait
                 Dim AppDetails As New Process
                 With AppDetails
                     With .StartInfo
-                        ' Started by file name with its own folder as working directory, so it
-                        ' runs from that folder.
-                        .FileName = IO.Path.GetFileName(e.Argument.ToString)
+                        ' Started by its full path with its own folder as working directory, so
+                        ' it runs from that folder.
+                        .FileName = e.Argument.ToString
                         .WindowStyle = ProcessWindowStyle.Maximized
                         .WorkingDirectory = IO.Path.GetDirectoryName(e.Argument.ToString)
                     End With

@@ -1,0 +1,65 @@
+''' <summary>
+''' Job 2, the Classic view: the GRU grid's Add and Delete through SetBound and the plug-ins'
+''' MoveBound and RemoveBound, the list buttons' fields and the list's own Add.
+''' </summary>
+Public Class ClassicTests
+    <Fact>
+    Public Sub AddGruAddsItsFieldsInBothFilesAndDeleteRemovesThem()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        SetBound("ADD", "mesh_2[4]", "GRU_COUNT")
+        Assert.True(File.Field.ContainsKey("mesh_2[4;DRN[3]]"))
+        Assert.True(File.Field.ContainsKey("mesh_2[4;FCAN[3:5]]"))
+        Assert.True(File.Field.ContainsKey("mesh_2[2;DEPEN_1[3]]"))
+
+        ' Delete asks first (00B15), here answered by a saved preference, then which GRU to remove.
+        Message.Append("00B15")
+        Message.Preference("00B15") = "True"
+        OnDialog(Of Form)(
+            Sub(Choose)
+                CType(Choose.Controls.Find("Box_Choose", True)(0), ComboBox).SelectedIndex = 2
+                Choose.Close()
+            End Sub)
+        SetBound("REMOVE", "mesh_2[4]", "GRU_COUNT")
+        Assert.False(File.Field.ContainsKey("mesh_2[4;DRN[3]]"))
+        Assert.True(File.Field.ContainsKey("mesh_2[4;DRN[2]]"))
+    End Sub
+
+    <Fact>
+    Public Sub EditedGruValueIsWrittenToTheClassFile()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Dim Box As New TextBox With {.Name = "mesh_2[4;GRU[2]]", .Text = "Wetland"}
+        Setting.Verify = False
+        Assert.Equal("Wetland", SetValue("SAVE", Box))
+        Dim Target As String = Runnable.NewDirectory()
+        Setting.Directory = Target
+        ParaMESH_IO.Files.DLL.Write("mesh_2[4]")
+        Assert.Contains("05Wetland/FCAN/LAMX", IO.File.ReadAllText(Path.Combine(Target, "MESH_parameters_CLASS.ini")))
+    End Sub
+
+    <Fact>
+    Public Sub ListOpensUnderItsCountKeyAndItsAddListsTheNewPoint()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Dim Names As New List(Of String)
+        Dim Rows As New List(Of String)
+        OnDialog(Of ParaMESH_Fields)(
+            Sub(Fields)
+                Names.Add(Fields.Name)
+                OnDialog(Of ParaMESH_Fields)(
+                    Sub(Again)
+                        Names.Add(Again.Name)
+                        For Each Row As Control In Again.Panel.Controls
+                            Rows.Add(Row.Name)
+                        Next
+                        Again.Close()
+                    End Sub)
+                Fields.Cmd_Add.PerformClick()
+            End Sub)
+        LoadFields("mesh_2[3;GRID]", New List(Of String), False)
+        Assert.Equal({"mesh_2[3;GRID_COUNTX]", "mesh_2[3;GRID_COUNTX]"}, Names.ToArray())
+        Assert.Equal({"mesh_2[3;GRID_1[1]]", "mesh_2[3;GRID_2[1]]", "mesh_2[3;GRID_3[1]]"}, Rows.ToArray())
+        Assert.True(File.Field.ContainsKey("mesh_2[3;GRID_3[1]]"))
+    End Sub
+End Class
