@@ -48,6 +48,16 @@ Module Runnable
     End Sub
 
     ''' <summary>
+    ''' Writes every file into a folder as the WRITE job of ParaMESH_Wait does.
+    ''' </summary>
+    Public Sub Write(ByVal Folder As String)
+        Setting.Directory = Folder
+        For Each Name As String In File.Keys
+            ParaMESH_IO.Files.DLL.Write(Name)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' A new empty working directory.
     ''' </summary>
     Public Function NewDirectory() As String
