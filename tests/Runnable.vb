@@ -58,6 +58,18 @@ Module Runnable
     End Sub
 
     ''' <summary>
+    ''' Runs a job of ParaMESH_Wait's file worker and waits for it, as ReadFiles and SaveFiles do.
+    ''' </summary>
+    Public Sub Job(ByVal Name As String)
+        Using Wait As New ParaMESH_Wait
+            Wait.Ext_File.RunWorkerAsync(Name)
+            While Wait.Ext_File.IsBusy
+                Application.DoEvents()
+            End While
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A new empty working directory.
     ''' </summary>
     Public Function NewDirectory() As String

@@ -1173,7 +1173,7 @@ Module ParaMESH_IO
                                     Col_Body += File.Field.PadRight(ID)
                                 Else
                                     File.Field.Value(ID) &= ParaMESH_Utilities.FormatValue(Reader(Row_Head).ToString.Substring(Col_Body, Reader(Row_Head).ToString.IndexOf(File.Field.LastChar(ID), Col_Body) - Col_Body).Trim, ID)
-                                    Col_Body += File.Field.LastChar(ID).ToString.Length
+                                    Col_Body = Reader(Row_Head).ToString.IndexOf(File.Field.LastChar(ID), Col_Body) + File.Field.LastChar(ID).ToString.Length
                                 End If
                                 If File.Field.Tail(ID) <> "" Then
                                     Col_Body += File.Field.Tail(ID).Length
