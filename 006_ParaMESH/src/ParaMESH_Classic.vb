@@ -29,11 +29,12 @@ Partial Public Class ParaMESH_Classic
     ''' Perform actions before form is loaded
     ''' </summary>
     Private Sub ParaMESH_Classic_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ' Without the start flag the directory setting is cleared and the form is asked to close.
-        ' The rest of this handler still runs afterwards.
+        ' Without the start flag the directory setting is cleared and the form closes. The rest of
+        ' this handler is skipped, as the closed form is already disposed under Mono.
         If (Setting.Start = False) Then
             Setting.Directory = ""
             Me.Close()
+            Exit Sub
         End If
 
         'Add `Me` form to the List of Classic Forms
