@@ -6,6 +6,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Module Runnable
     Private Folder As String = ""
+    Private Source As String = ""
 
     ''' <summary>
     ''' Starts the program's stores as MyApplication_Startup does, without its dialogs: the
@@ -14,7 +15,7 @@ Module Runnable
     ''' </summary>
     Public Sub Start(Optional ByVal KeepMessages As Boolean = False)
         If Folder = "" Then
-            Dim Source As String = AppDomain.CurrentDomain.BaseDirectory
+            Source = AppDomain.CurrentDomain.BaseDirectory
             Do Until IO.File.Exists(Path.Combine(Source, "out", "ParaMESH.exe"))
                 Source = Path.GetDirectoryName(Source.TrimEnd("/"c))
             Loop
@@ -27,6 +28,8 @@ Module Runnable
             Next
         End If
         Directory.SetCurrentDirectory(Folder)
+        ' The shipped settings, as a test may have rewritten them through Configuration.Close.
+        IO.File.Copy(Path.Combine(Source, "..", "ParaMESH_IO", "run", "ParaMESH_IO.txt"), "ParaMESH_IO.txt", True)
         File.Clear()
         ParaMESH_IO.Configuration.Start()
         ParaMESH_IO.Configuration.LoadEnvironments()
