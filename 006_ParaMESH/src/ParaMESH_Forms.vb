@@ -228,6 +228,8 @@ Module ParaMESH_Forms
                 AddHandler .LostFocus, AddressOf On_LostFocus
                 'add context menu
                 Dim ContextMenu As New ParaMESH_Menu
+                ' Clearing ContextMenu keeps Mono's own edit menu from showing in place of this one.
+                .ContextMenu = Nothing
                 .ContextMenuStrip = ContextMenu.Ext_ContextMenu
                 'attribute variables
                 .Name = FieldID

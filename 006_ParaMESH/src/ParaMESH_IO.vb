@@ -66,6 +66,9 @@ Module ParaMESH_IO
                             '
                             For Each ENT As Control In .Controls
                                 With ENT
+                                    ' Clearing ContextMenu keeps Mono's own edit menu of a text box
+                                    ' from showing in place of this one.
+                                    .ContextMenu = Nothing
                                     .ContextMenuStrip = File_Menu.Ext_ContextMenu
                                     ' Only named TextBoxes are wired. Enter, KeyDown and Leave are
                                     ' added only to tab stops, while the mouse and focus handlers

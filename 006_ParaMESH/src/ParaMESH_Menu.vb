@@ -8,8 +8,13 @@ Public Class ParaMESH_Menu
     Private Sub Ext_ContextMenu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Ext_ContextMenu.Opening
         With Ext_ContextMenu
             ' Undo the previous merge first, or the bound and field items merged for the last text
-            ' box would stay on the menu for this one.
-            ToolStripManager.RevertMerge(Ext_ContextMenu)
+            ' box would stay on the menu for this one. Mono's RevertMerge throws, with nothing merged
+            ' or with a separator on the menu; the merged items then stay, and as Merge moves them
+            ' out of their source, a second merge adds none twice.
+            Try
+                ToolStripManager.RevertMerge(Ext_ContextMenu)
+            Catch ex As Exception
+            End Try
             If (TypeOf (.SourceControl) Is TextBox) Then
                 With .SourceControl
                     If (.Name.Length > 0) And (.TabStop = False) Then
