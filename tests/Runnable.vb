@@ -39,25 +39,19 @@ Module Runnable
     End Sub
 
     ''' <summary>
-    ''' Reads the files of a working directory as the READ job of ParaMESH_Wait does.
+    ''' Reads the files of a working directory through ParaMESH_Wait's READ job.
     ''' </summary>
     Public Sub Read(ByVal Folder As String)
         Setting.Directory = Folder
-        File.Field.Clear()
-        For Each Name As String In File.Keys
-            ParaMESH_IO.Configuration.LoadDefault(Name)
-            ParaMESH_IO.Files.DLL.Read(Name)
-        Next
+        Job("READ")
     End Sub
 
     ''' <summary>
-    ''' Writes every file into a folder as the WRITE job of ParaMESH_Wait does.
+    ''' Writes every file into a folder through ParaMESH_Wait's WRITE job.
     ''' </summary>
     Public Sub Write(ByVal Folder As String)
         Setting.Directory = Folder
-        For Each Name As String In File.Keys
-            ParaMESH_IO.Files.DLL.Write(Name)
-        Next
+        Job("WRITE")
     End Sub
 
     ''' <summary>
