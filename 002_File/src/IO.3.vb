@@ -334,16 +334,16 @@ Partial Public Class IO
 #End Region
 
     ''' <summary>
-    ''' Hiding the top-level form ends a modal ShowDialog while leaving its controls readable until
-    ''' the caller disposes it.
+    ''' Setting the top-level form's DialogResult ends a modal ShowDialog while leaving its controls
+    ''' readable until the caller disposes it; under Mono, Hide would leave the owner disabled.
     ''' </summary>
     Public Sub On_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        CType(sender, Control).TopLevelControl.Hide()
+        CType(CType(sender, Control).TopLevelControl, Form).DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>
     ''' Events from anything other than a CheckBox are ignored. On Yes the box is left checked and
-    ''' the form is hidden. On No it is unchecked, so the removal is not carried out.
+    ''' the dialog ends. On No it is unchecked, so the removal is not carried out.
     ''' </summary>
     Public Sub On_Remove(ByVal sender As Object, ByVal e As System.EventArgs)
         If TypeOf sender Is CheckBox Then
@@ -353,7 +353,7 @@ Partial Public Class IO
             If Answer = MsgBoxResult.Yes Then
                 Dim Dummy_Check As CheckBox = CType(sender, CheckBox)
                 Dummy_Check.Checked = True
-                Dummy_Check.TopLevelControl.Hide()
+                CType(Dummy_Check.TopLevelControl, Form).DialogResult = DialogResult.OK
                 Dummy_Check = Nothing
             Else
                 CType(sender, CheckBox).Checked = False

@@ -192,8 +192,8 @@ Public Class IO
                 .Dock = DockStyle.Fill
                 .Text = "Continue"
 
-                ' Both buttons end the dialog by hiding the form, which returns from ShowDialog.
-                ' Nothing sets DialogResult, so callers read the selection rather than a result.
+                ' Both buttons end the dialog through its DialogResult, which returns from ShowDialog
+                ' and leaves the form undisposed. Callers read the selection rather than the result.
                 AddHandler Cmd_Choose.Click, AddressOf On_Click
             End With
 
@@ -736,7 +736,7 @@ Public Class IO
                         End If
                     End If
 
-                    ' Hiding ends ShowDialog without disposing the form, so it is disposed here.
+                    ' Ending ShowDialog does not dispose the form, so it is disposed here.
                     Box.Dispose()
                     Box = Nothing
                 End If
@@ -988,9 +988,9 @@ Public Class IO
     Public Sub On_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         '''''''''''''''''''''''
-        'Hide the modal form after the user clicks a command button (Cmd_Choose).
+        'End the modal form after the user clicks a command button (Cmd_Choose).
         '''''''''''''''''''''''
-        CType(sender, Control).TopLevelControl.Hide()
+        CType(CType(sender, Control).TopLevelControl, Form).DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>
@@ -1000,7 +1000,7 @@ Public Class IO
     Public Sub On_Remove(ByVal sender As Object, ByVal e As System.EventArgs)
 
         '''''''''''''''''''''''
-        'Hide the modal form after the user clicks a command button (Opt_RemoveAll).
+        'End the modal form after the user clicks a command button (Opt_RemoveAll).
         '''''''''''''''''''''''
         If TypeOf sender Is CheckBox Then
             Dim Result As MsgBoxResult = Nothing
@@ -1009,7 +1009,7 @@ Public Class IO
             Result = MsgBox("The bounds cannot be recovered once they are removed.  Do you wish to continue?", MsgBoxStyle.YesNo, "ParaMESH")
             If Result = MsgBoxResult.Yes Then
                 With CType(sender, CheckBox)
-                    .Checked = True : .TopLevelControl.Hide()
+                    .Checked = True : CType(.TopLevelControl, Form).DialogResult = DialogResult.OK
                 End With
             Else
                 CType(sender, CheckBox).Checked = False

@@ -112,8 +112,8 @@ Public Class IO
             With Cmd_Click
                 .Dock = DockStyle.Fill
                 .Text = "Continue"
-                ' Continue hides rather than closes the form. This ends ShowDialog but keeps the
-                ' controls readable, and the caller disposes the form afterwards.
+                ' Continue sets the form's DialogResult rather than closing it. This ends ShowDialog
+                ' but keeps the controls readable, and the caller disposes the form afterwards.
                 AddHandler .Click, AddressOf On_Click
             End With
 
@@ -281,7 +281,7 @@ Public Class IO
 
                     Box_Bound.Items.AddRange(List_Bound.ToArray)
                     Obj_Window.ShowDialog()
-                    ' Read after ShowDialog returns. The dialog is only hidden, so the combo box
+                    ' Read after ShowDialog returns. The dialog is not disposed, so the combo box
                     ' still holds its text until Dispose below.
                     Select_Bound = Box_Bound.Text
 
@@ -540,8 +540,9 @@ Public Class IO
     End Function
 
     Public Sub On_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' Hiding the top-level form ends its ShowDialog call.
-        DirectCast(sender, Control).TopLevelControl.Hide()
+        ' Setting the top-level form's DialogResult ends its ShowDialog call; under Mono, Hide
+        ' would leave the owner disabled.
+        DirectCast(DirectCast(sender, Control).TopLevelControl, Form).DialogResult = DialogResult.OK
     End Sub
 
     Public Sub On_Remove(ByVal sender As Object, ByVal e As EventArgs)
@@ -552,14 +553,14 @@ Public Class IO
             'Show warning message box
             Obj_MsgBoxResult = MsgBox("The bounds cannot be recovered once they are removed.  Do you wish to continue?", MsgBoxStyle.YesNo, "ParaMESH")
 
-            'Hide the parent form if the results show that the user wants to remove the bounds
+            'End the parent form if the results show that the user wants to remove the bounds
             If Obj_MsgBoxResult = MsgBoxResult.Yes Then
                 ' Checked is set from the answer, whatever the click itself toggled. As a result,
                 ' only Yes leaves the option checked and closes the dialog, and callers read
                 ' Checked as the remove-all choice.
                 With DirectCast(sender, CheckBox)
                     .Checked = True
-                    .TopLevelControl.Hide()
+                    DirectCast(.TopLevelControl, Form).DialogResult = DialogResult.OK
                 End With
 
             Else

@@ -13,6 +13,10 @@ Partial Public Class ParaMESH_Control
     End Sub
 
     Private Sub ParaMESH_Control_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Mono does not close owned forms, such as the tooltips, with their owner.
+        For Each Owned As Form In Me.OwnedForms
+            Owned.Close()
+        Next
         With ParaMESH_IO.Developer.Forms
             If .Contains(Me) = True Then
                 .Remove(Me)

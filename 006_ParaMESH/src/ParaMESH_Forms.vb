@@ -216,16 +216,19 @@ Module ParaMESH_Forms
             ' The box is wired and enabled only when its field exists and the parameter that field
             ' points to also exists.
             If File.Field.ContainsKey(FieldID) And File.Parameter.ContainsKey(File.Field.ParameterID(FieldID)) Then
-                'control events
-                AddHandler .Enter, AddressOf On_Enter
-                AddHandler .KeyDown, AddressOf On_KeyDown
-                AddHandler .Leave, AddressOf On_Leave
-                AddHandler .MouseDown, AddressOf On_MouseDown
-                ' Hovering makes the box bold, and leaving or losing focus makes it regular again.
-                ' MouseLeave also closes the tooltips.
-                AddHandler .MouseEnter, AddressOf On_GotFocus
-                AddHandler .MouseLeave, AddressOf On_LostFocus
-                AddHandler .LostFocus, AddressOf On_LostFocus
+                'control events, added once: a box already named for its field has them, as every
+                'Populate sets the form again
+                If .Name <> FieldID Then
+                    AddHandler .Enter, AddressOf On_Enter
+                    AddHandler .KeyDown, AddressOf On_KeyDown
+                    AddHandler .Leave, AddressOf On_Leave
+                    AddHandler .MouseDown, AddressOf On_MouseDown
+                    ' Hovering makes the box bold, and leaving or losing focus makes it regular
+                    ' again. MouseLeave also closes the tooltips.
+                    AddHandler .MouseEnter, AddressOf On_GotFocus
+                    AddHandler .MouseLeave, AddressOf On_LostFocus
+                    AddHandler .LostFocus, AddressOf On_LostFocus
+                End If
                 'add context menu
                 Dim ContextMenu As New ParaMESH_Menu
                 ' Clearing ContextMenu keeps Mono's own edit menu from showing in place of this one.

@@ -1074,13 +1074,7 @@ Module ParaMESH_IO
             For Each ENT As String In File.Keys
                 If File.EnvironmentID(ENT) = Setting.EnvironmentID Then
                     Path = Setting.Directory & "\" & File.Name(ENT)
-                    If IO.File.Exists(Path) Then
-                        Try
-                            System.Diagnostics.Process.Start(Path)
-                        Catch ex As Exception
-                            ParaMESH_Main.CallWarning("00A15", "Path: " & Path)
-                        End Try
-                    End If
+                    If IO.File.Exists(Path) Then ParaMESH_Main.CallOpen(Path)
                 End If
             Next
             '

@@ -328,8 +328,7 @@ Module ParaMESH_Instructions
                 Obj_Form.Enabled = True
             Next
             If CallYesNo("00B16", False, "Directory: " & Setting.Directory) Then
-                ' Starting a folder path opens it in the shell.
-                System.Diagnostics.Process.Start(Setting.Directory)
+                CallOpen(Setting.Directory)
             End If
         End If
         SetFocus()

@@ -152,6 +152,25 @@ Friend Module ParaMESH_Main
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Hands a file, a folder or a web page to the desktop's default program. Under Unix, where
+    ''' Mono's Process.Start of a path never runs xdg-open, xdg-open is started with the path in
+    ''' "/" form. A failure shows 00A15; a program still open after 5 seconds is left to run.
+    ''' </summary>
+    Public Sub CallOpen(ByVal Path As String)
+        Try
+            If System.Environment.OSVersion.Platform = PlatformID.Unix Then
+                Using Opener As Process = Process.Start(New ProcessStartInfo("xdg-open", """" & Path.Replace("\", "/") & """") With {.UseShellExecute = False})
+                    If Opener.WaitForExit(5000) AndAlso Opener.ExitCode <> 0 Then CallWarning("00A15", "Path: " & Path)
+                End Using
+            Else
+                Process.Start(Path)
+            End If
+        Catch ex As Exception
+            CallWarning("00A15", "Path: " & Path)
+        End Try
+    End Sub
+
     Public Sub CallRestart()
         Application.Restart()
     End Sub

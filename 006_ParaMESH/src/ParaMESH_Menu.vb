@@ -159,12 +159,12 @@ Public Class ParaMESH_Menu
                 End If
                 .RootFolder = System.Environment.SpecialFolder.Desktop
                 .ShowNewFolderButton = True
-                .ShowDialog()
-                ' The path is copied whatever the dialog returns.
+                ' Cancel leaves the working directory as it was and saves nothing.
+                If .ShowDialog() <> DialogResult.OK Then Exit Sub
                 Setting.Directory = .SelectedPath
             End With
         End Using
-        ' An empty path, as when no folder was chosen, skips the save.
+        ' An empty path skips the save.
         If Setting.Directory.Length > 0 Then
             SaveFiles(False)
         End If
@@ -182,11 +182,13 @@ Public Class ParaMESH_Menu
         End If
         ' The directory is cleared whether or not the session was saved.
         Setting.Directory = ""
+        ' The open windows leave Developer.Forms before ParaMESH_Developer is shown, as its Shown
+        ' waits for that list to empty and Mono raises Shown inside Show. They close afterwards.
+        Dim Closing As New List(Of ParaMESH_Control)(Developer.Forms)
+        Developer.Forms.Clear()
         ParaMESH_Developer.Show()
-        For Form As Integer = Developer.Forms.Count - 1 To 0 Step -1
-            ' Counting down keeps the loop valid if closing a form removes it from
-            ' Developer.Forms.
-            Developer.Forms(Form).Close()
+        For Form As Integer = Closing.Count - 1 To 0 Step -1
+            Closing(Form).Close()
         Next
     End Sub
 
@@ -265,7 +267,7 @@ Public Class ParaMESH_Menu
     End Sub
 
     Private Sub Ext_Online_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ext_Online.Click
-        Process.Start("http://www.paramodel.example/")
+        CallOpen("http://www.paramodel.example/")
     End Sub
 
     Private Sub Ext_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ext_About.Click

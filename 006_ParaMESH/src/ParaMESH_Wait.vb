@@ -73,8 +73,9 @@ Public Class ParaMESH_Wait
         End Select
     End Sub
     Private Sub Ext_Developer_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Ext_Developer.DoWork
-        ' A Nothing argument or a name missing from File is ignored.
-        If Not IsNothing(e.Argument) Then If File.ContainsKey(e.Argument.ToString) Then ParaMESH_IO.Developer.Load(e.Argument.ToString)
+        ' A Nothing argument or a name missing from File is ignored. The panel is built on this
+        ' form's thread, as Mono never shows a context menu made on the worker's.
+        If Not IsNothing(e.Argument) Then If File.ContainsKey(e.Argument.ToString) Then Me.Invoke(Sub() ParaMESH_IO.Developer.Load(e.Argument.ToString))
     End Sub
     ''' <summary>
     ''' The worker stays busy until the launched program exits, so closing the form meanwhile asks

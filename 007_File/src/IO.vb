@@ -194,8 +194,8 @@ Public Class IO
 			With Cmd_Continue
 				.Dock = DockStyle.Fill
 				.Text = "Continue"
-				' On_Click and On_Remove hide the top-level form rather than closing it. The
-				' controls and their state therefore stay readable after the dialog is dismissed.
+				' On_Click and On_Remove end the top-level form through its DialogResult rather than
+				' closing it. The controls and their state therefore stay readable afterwards.
 				AddHandler .Click, AddressOf On_Click
 			End With
 
@@ -523,7 +523,7 @@ Public Class IO
 		'			e					Event
 		'-------------------------------------------------------------------------------
 
-		CType(sender, Control).TopLevelControl.Hide()
+		CType(CType(sender, Control).TopLevelControl, Form).DialogResult = DialogResult.OK
 	End Sub
 	Sub On_Remove(ByVal sender As Object, ByVal e As EventArgs)
 		'-------------------------------------------------------------------------------
@@ -539,7 +539,7 @@ Public Class IO
 			If MsgBox("The bounds cannot be recovered once they are removed.  Do you wish to continue?", MsgBoxStyle.YesNo, "ParaMESH") = MsgBoxResult.Yes Then
 				With CType(sender, CheckBox)
 					.Checked = True
-					.TopLevelControl.Hide()
+					CType(.TopLevelControl, Form).DialogResult = DialogResult.OK
 				End With
 			Else
 				CType(sender, CheckBox).Checked = False
