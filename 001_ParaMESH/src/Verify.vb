@@ -347,8 +347,8 @@ Public Class Verify
                 Sum_FCAN += (Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) * 100)
                 ' Example: siblings 0.5 and 0.3 with 0.1 under test give 50 + 30 + 10 = 90, which
                 ' is not 100. Every fraction of the GRU is flagged, and this one is offered (100 -
-                ' 80) / 100 = 0.2.
-                If Not Sum_FCAN = 100 Then
+                ' 80) / 100 = 0.2. The sum is rounded, as 13 + 29 + 58 in floating point is not 100.
+                If Not Math.Round(Sum_FCAN, 6) = 100 Then
                     For Each Temp_Key As String In Sum_FCAN_Temp.Keys
                         Obj_Error.Item(Temp_Key) = "The sum of the canopy types (GRU " & Obj_GRU.ToString & ") must equal {1}."
                         Obj_NewValue.Item(Temp_Key) = Obj_Value.Item(Temp_Key)
@@ -686,9 +686,9 @@ Public Class Verify
                     ' under test give 105. All six layers are flagged, the other five keep their
                     ' file values, and this layer is offered 100 - 90 = 10. SDEP is marked as
                     ' referenced. The suggestion is negative when the other five alone exceed
-                    ' SDEP.
+                    ' SDEP. The sum is rounded, as a sum of decimal fractions is inexact.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(Obj_Key) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) - Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))).ToString
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH2")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
@@ -719,7 +719,7 @@ Public Class Verify
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 2 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
@@ -750,7 +750,7 @@ Public Class Verify
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 3 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
@@ -781,7 +781,7 @@ Public Class Verify
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 4 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
@@ -812,7 +812,7 @@ Public Class Verify
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 5 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH6")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
@@ -843,7 +843,7 @@ Public Class Verify
                 Else
                     ' Same rule as SOIL_DEPTH1, with layer 6 as the one recomputed.
                     Dim Sum_Soil_Depth As Double = Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH2"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH3"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH4"))) + Convert.ToDouble(Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH5")))
-                    If Not Sum_Soil_Depth = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
+                    If Not Math.Round(Sum_Soil_Depth, 6) = Convert.ToDouble(Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1))) Then
                         Obj_Error.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = "The thickness of all six soil layers must sum to the total depth of the soil column {" & Obj_Value.Item(BuildKey("mesh_2[4]", "SDEP", 1)) & "}"
                         Obj_NewValue.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))
                         Obj_ModValues.Item(BuildKey(File_ID, "SOIL_DEPTH1")) = Obj_Value.Item(BuildKey(File_ID, "SOIL_DEPTH1"))

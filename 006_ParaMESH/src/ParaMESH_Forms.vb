@@ -377,9 +377,9 @@ Module ParaMESH_Forms
             'release forms
             If Forms_Tool.Count > 0 Then
                 ' Tooltips are closed from the end of the list, and the list is cleared
-                ' afterwards.
+                ' afterwards. Dispose, as Mono ignores Close while a modal dialog has them disabled.
                 For Index As Integer = (Forms_Tool.Count - 1) To 0 Step -1
-                    Forms_Tool(Index).Close()
+                    Forms_Tool(Index).Dispose()
                 Next Index
                 Forms_Tool.Clear()
             End If

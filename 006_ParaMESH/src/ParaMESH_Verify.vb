@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 ''' <summary>
 ''' Verify_Store is shared module state, and every call clears it, including the recursive calls
-''' made after a dialog. Code reading it after such a call sees only the inner call's values.
+''' made after a dialog. After the list dialog's recursive call, the listed fields are put back.
 ''' </summary>
 Friend Module ParaMESH_Verify
     '********************************************************************************************************************************
@@ -296,7 +296,9 @@ Friend Module ParaMESH_Verify
                             If Field.ContainsKey(FieldID) = True Then
                                 'Ignore value
                                 If Convert.ToBoolean(.Item("Grd_Ignore", Y).Value) = True Then
+                                    ' As with Verify_Value, the value entered is kept.
                                     Field.Verify(FieldID) = False
+                                    Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
                                 Else
                                     'Set the new value
                                     Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(.Item("Grd_NewValue", Y).Value.ToString, FieldID)
@@ -318,6 +320,11 @@ Friend Module ParaMESH_Verify
 
             'Verify changes
             Verify(Local_Obj)
+            ' The nested check left only its own fields in Verify_Store. The listed fields go back
+            ' in, so that RefreshForms shows every value the list set.
+            For Each FieldID As String In Error_Obj.Keys
+                Verify_Store(FieldID) = Field.Value(FieldID)
+            Next
 
             'Set field as unmodified
             For Each FieldID As String In Local_Obj.Keys
