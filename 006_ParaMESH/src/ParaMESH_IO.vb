@@ -233,9 +233,14 @@ Module ParaMESH_IO
 
         ''' <summary>
         ''' This asks the file's plug-in, through File.IO.Start, to fill the field stores and
-        ''' parameter defaults. A missing type or method does nothing.
+        ''' parameter defaults. A missing type or method does nothing. An ASCII file has no plug-in:
+        ''' its fields and defaults are read again from its FILE definition.
         ''' </summary>
         Public Shared Sub LoadDefault(ByVal File_ID As String)
+            If File.Format(File_ID).ToUpper = "ASCII" Then
+                Read("FILE", File.Source(File_ID), File.EnvironmentID(File_ID), File_ID)
+                Exit Sub
+            End If
             Dim Assem_IO As Assembly = Assembly.LoadFrom(File.Source(File_ID))
             Dim Asmb_IO As Type = Assem_IO.GetType("File.IO")
             '
@@ -514,14 +519,16 @@ Module ParaMESH_IO
                                     ' Definitions are keyed under their file by inserting ";name"
                                     ' before the file key's closing bracket. For example,
                                     ' "ENV1[INPUT]" with name "3" becomes "ENV1[INPUT;3]".
+                                    ' LoadDefault reads the definition again after READ has cleared
+                                    ' only the fields, so what is defined already is kept.
                                     ID = File_ID.Insert(File_ID.Length - 1, ";" & ParaMESH_Utilities.ReturnValue(ENT, False))
-                                    File.Parameter.Append(ID)
+                                    If Not File.Parameter.ContainsKey(ID) Then File.Parameter.Append(ID)
                                 ElseIf ENT.Contains(":COLLECTION[") Then
                                     ID = File_ID.Insert(File_ID.Length - 1, ";" & ParaMESH_Utilities.ReturnValue(ENT, False))
-                                    File.Collection.Append(ID)
+                                    If Not File.Collection.ContainsKey(ID) Then File.Collection.Append(ID)
                                 ElseIf ENT.Contains(":COUNTER[") Then
                                     ID = File_ID.Insert(File_ID.Length - 1, ";" & ParaMESH_Utilities.ReturnValue(ENT, False))
-                                    File.Counter.Append(ID)
+                                    If Not File.Counter.ContainsKey(ID) Then File.Counter.Append(ID)
                                 ElseIf ENT.Contains(":FIELD[") Then
                                     ID = File_ID.Insert(File_ID.Length - 1, ";" & ParaMESH_Utilities.ReturnValue(ENT, False))
                                     File.Field.Append(ID)
@@ -1128,7 +1135,8 @@ Module ParaMESH_IO
                 End If
                 '
                 Col_Body = 0
-                Row_Head = 0
+                ' A header line found above is not data, as Write puts it on a line of its own.
+                Row_Head = If(Header <> "" AndAlso Reader(0).ToString.ToUpper.Contains(Header.ToUpper), 1, 0)
                 Col_Head = 1
                 Row_Body = 1
                 Col_Index = 1
@@ -1216,7 +1224,7 @@ Module ParaMESH_IO
                             Col_Body += File.Counter.PadRight(ID)
                         Else
                             Col_Index = Convert.ToInt32(Reader(Row_Head).ToString.Substring(Col_Body, Reader(Row_Head).ToString.IndexOf(File.Counter.LastChar(ID), Col_Body + 1) - Col_Body).Trim)
-                            Col_Body += File.Counter.LastChar(ID).ToString.Length
+                            Col_Body = Reader(Row_Head).ToString.IndexOf(File.Counter.LastChar(ID), Col_Body + 1) + File.Counter.LastChar(ID).ToString.Length
                         End If
                         If File.Counter.Tail(ID) <> "" Then
                             Col_Body += File.Counter.Tail(ID).Length

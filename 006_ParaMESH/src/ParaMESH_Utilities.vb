@@ -31,6 +31,8 @@ Module ParaMESH_Utilities
 
         ' Unknown fields, and parameter types other than DOUBLE and INTEGER, come back unchanged.
         If Not File.Field.ContainsKey(Field_ID) Then Return Value
+        ' Each repeat of an ASCII collection is formatted on its own.
+        If SplitRepeats(Value, Field_ID).Length > 1 Then Return String.Join(":", SplitRepeats(Value, Field_ID).Select(Function(Repeat) FormatValue(Repeat, Field_ID)))
 
         Dim Parameter_ID As String = File.Field.ParameterID(Field_ID)
         Select Case File.Parameter.Type(Parameter_ID).ToUpper
@@ -119,6 +121,15 @@ Module ParaMESH_Utilities
 
         Return Value
 
+    End Function
+
+    ''' <summary>
+    ''' A field of an ASCII file holds its collection's repeats in one value, "a:b:c", as Files.ASCII
+    ''' reads and writes them; each repeat is a value of its own. Any other value is one value.
+    ''' </summary>
+    Public Function SplitRepeats(ByVal Value As String, ByVal Field_ID As String) As String()
+        If Field_ID.Contains(";") AndAlso File.Format(Field_ID.Substring(0, Field_ID.IndexOf(";")) & "]").ToUpper = "ASCII" Then Return Value.Split(":"c)
+        Return New String() {Value}
     End Function
 
     Public Function SetValue(ByVal Action As String, ByVal Control As TextBox, Optional ByVal ExtendedBackup As Boolean = False) As String

@@ -76,12 +76,16 @@ Friend Module ParaMESH_Verify
                     End If
                 End If
 
-                'Verify that the value is valid
-                Local_Obj = Check(Obj_Values(FieldID),
-                                  Parameter.MaxLength(EmbeddedID), Parameter.DefaultValue(EmbeddedID), Parameter.Type(EmbeddedID),
-                                  Parameter.Range(EmbeddedID), Parameter.RangeSet(EmbeddedID),
-                                  Parameter.Bound(EmbeddedID), Bound,
-                                  Parameter.Field(EmbeddedID), Field)
+                'Verify that the value is valid, each repeat of an ASCII collection on its own: the
+                'first that fails gives the message
+                For Each Repeat As String In ParaMESH_Utilities.SplitRepeats(Obj_Values(FieldID), FieldID)
+                    Local_Obj = Check(Repeat,
+                                      Parameter.MaxLength(EmbeddedID), Parameter.DefaultValue(EmbeddedID), Parameter.Type(EmbeddedID),
+                                      Parameter.Range(EmbeddedID), Parameter.RangeSet(EmbeddedID),
+                                      Parameter.Bound(EmbeddedID), Bound,
+                                      Parameter.Field(EmbeddedID), Field)
+                    If Local_Obj("Message").Length > 0 Then Exit For
+                Next
 
                 ' Check always fills both keys. An empty Message means the value passed.
                 If Local_Obj.ContainsKey("Message") = True And Local_Obj.ContainsKey("NewValue") = True Then
@@ -455,8 +459,9 @@ Friend Module ParaMESH_Verify
             'Initialize local variable
             If Type.ToUpper = "STRING" Then
                 ' Only STRING parameters are length-checked. For example, with MaxLength 8, a
-                ' 10-character value is suggested as its first 8 characters.
-                If Value.Length > MaxLength Then
+                ' 10-character value is suggested as its first 8 characters. As in FormatValue, a
+                ' MaxLength of 1 or less sets no limit.
+                If Value.Length > MaxLength And MaxLength > 1 Then
                     'Specify error message
                     Output += "is {" & Value.Length.ToString & "} characters long.  The value must be less than or equal to the field length of {" & MaxLength.ToString & "} characters in length."
 

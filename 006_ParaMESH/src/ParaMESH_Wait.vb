@@ -33,22 +33,21 @@ Public Class ParaMESH_Wait
         End Select
     End Sub
     ''' <summary>
-    ''' Only files of the current environment are handled; format names match regardless of case. On
-    ''' READ the definitions are read anew, as the fields of an ASCII file and their layout come from
-    ''' its FILE definition, and a DLL file's plug-in loads its defaults before it reads the file.
+    ''' Only files of the current environment are handled. On READ, defaults load before the format
+    ''' reader, so files of other formats still get defaults; format names match regardless of case.
     ''' </summary>
     Private Sub Ext_File_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Ext_File.DoWork
         Dim Name As String
         Select Case e.Argument.ToString
             Case "READ"
-                ParaMESH_IO.Configuration.StartDefinitions()
+                File.Field.Clear()
                 For Each Name In File.Keys
                     If File.EnvironmentID(Name) = Setting.EnvironmentID Then
+                        ParaMESH_IO.Configuration.LoadDefault(Name)
                         Select Case File.Format(Name).ToUpper
                             Case "ASCII"
                                 ParaMESH_IO.Files.ASCII.Read(Setting.EnvironmentID, Name)
                             Case "DLL"
-                                ParaMESH_IO.Configuration.LoadDefault(Name)
                                 ParaMESH_IO.Files.DLL.Read(Name)
                         End Select
                     End If
