@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Job 2, the Classic view: the GRU grid's Add and Delete through SetBound and the plug-ins'
-''' MoveBound and RemoveBound, the list buttons' fields and the list's own Add.
+''' MoveBound and RemoveBound, the boxes and their tooltips, the list buttons' fields and the
+''' list's own Add.
 ''' </summary>
 Public Class ClassicTests
     <Fact>
@@ -12,15 +13,20 @@ Public Class ClassicTests
         Assert.True(File.Field.ContainsKey("mesh_2[4;FCAN[3:5]]"))
         Assert.True(File.Field.ContainsKey("mesh_2[2;DEPEN_1[3]]"))
 
-        ' Delete asks first (00B15), here answered by a saved preference, then which GRU to remove.
+        ' Delete asks first (00B15), here answered by a saved preference, then which GRU to remove
+        ' in the plug-in's chooser; the window below it is usable again afterwards.
         Message.Append("00B15")
         Message.Preference("00B15") = "True"
-        OnDialog(Of Form)(
-            Sub(Choose)
-                CType(Choose.Controls.Find("Box_Choose", True)(0), ComboBox).SelectedIndex = 2
-                Choose.Close()
-            End Sub)
-        SetBound("REMOVE", "mesh_2[4]", "GRU_COUNT")
+        Using Classic As New Form
+            Classic.Show()
+            OnDialog(Of Form)(
+                Sub(Choose)
+                    CType(Choose.Controls.Find("Box_Choose", True)(0), ComboBox).SelectedIndex = 2
+                    Choose.Controls.Find("Cmd_Panel", True)(0).Controls.OfType(Of Button).First().PerformClick()
+                End Sub)
+            SetBound("REMOVE", "mesh_2[4]", "GRU_COUNT")
+            Assert.True(Classic.Enabled)
+        End Using
         Assert.False(File.Field.ContainsKey("mesh_2[4;DRN[3]]"))
         Assert.True(File.Field.ContainsKey("mesh_2[4;DRN[2]]"))
     End Sub
@@ -36,6 +42,26 @@ Public Class ClassicTests
         Setting.Directory = Target
         ParaMESH_IO.Files.DLL.Write("mesh_2[4]")
         Assert.Contains("05Wetland/FCAN/LAMX", IO.File.ReadAllText(Path.Combine(Target, "MESH_parameters_CLASS.ini")))
+    End Sub
+
+    ''' <summary>
+    ''' Every Populate sets the form again; a box entered still shows one tooltip, gone when it is
+    ''' left.
+    ''' </summary>
+    <Fact>
+    Public Sub EnteredBoxShowsOneTooltipUntilItIsLeft()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Using Classic As New ParaMESH_Classic
+            Classic.Show()
+            Classic.Populate()
+            Classic.Box_TITLE.Focus()
+            Application.DoEvents()
+            Assert.Equal(1, Application.OpenForms.OfType(Of ParaMESH_Tool).Count())
+            Classic.Tab_MainControl.Focus()
+            Application.DoEvents()
+            Assert.Empty(Application.OpenForms.OfType(Of ParaMESH_Tool))
+        End Using
     End Sub
 
     <Fact>

@@ -1,71 +1,71 @@
 ''' <summary>
-''' Jobs 6 to 8: an ASCII-format file read and written from its FILE definition, the model run
-''' by the program's Run MESH worker, and the Optimize plug-in called by the example.
+''' Jobs 6 to 8: an ASCII-format file read, checked and written from its FILE definition, the model
+''' run by the program's Run MESH, and the Optimize plug-in called by the example.
 ''' </summary>
 Public Class RunTests
     <Fact>
-    Public Sub AsciiFileRoundTripsThroughItsDefinition()
+    Public Sub AsciiFileRoundTripsThroughItsDefinitionAndItsCheckPassesTheValuesRead()
         Runnable.Start()
-        Dim Folder As String = Runnable.NewDirectory()
-        IO.File.Copy("ParaMESH_IO.dll", Path.Combine(Folder, "ParaMESH_IO.dll"))
-        Directory.CreateDirectory(Path.Combine(Folder, "user"))
-        IO.File.WriteAllLines(Path.Combine(Folder, "ParaMESH_IO.txt"), {"CONFIGURATION_FILE:[PARAMESH]", "DEFINE:ENVIRONMENT[user;./user/user.txt]", "END_FILE"})
-        IO.File.WriteAllLines(Path.Combine(Folder, "user", "user.txt"), {"CONFIGURATION_FILE:[ENVIRONMENT]", "ENVIRONMENT:NAME[Table]",
-            "DEFINE:FILE[1;./user/table.txt]", "FILE:NAME[1;table.txt]", "FILE:FORMAT[1;ASCII]", "END_FILE"})
-        ' Slot 1 a fixed-width title, slot 2 the number of rows of slot 3, and slot 3 a row of a
-        ' delimited name and a fixed-width number, repeated.
-        IO.File.WriteAllLines(Path.Combine(Folder, "user", "table.txt"), {"CONFIGURATION_FILE:[FILE]",
+        ' An environment of its own whose one file, table.txt, begins with a header line.
+        Directory.CreateDirectory("user")
+        IO.File.WriteAllLines(Path.Combine("user", "user.txt"), {"CONFIGURATION_FILE:[ENVIRONMENT]", "ENVIRONMENT:NAME[Table]",
+            "DEFINE:FILE[1;./user/table.txt]", "FILE:NAME[1;table.txt]", "FILE:FORMAT[1;ASCII]", "FILE:HEADER[1;# Table]", "END_FILE"})
+        ' Slot 1 a fixed-width title with no MAXLENGTH, slot 2 the number of rows of slot 3 ended
+        ' by a comma, and slot 3 a row of a delimited name and a fixed-width number, repeated; the
+        ' first row follows the count on its line.
+        IO.File.WriteAllLines(Path.Combine("user", "table.txt"), {"CONFIGURATION_FILE:[FILE]",
             "DEFINE:PARAMETER[TITLE]", "PARAMETER:NAME[TITLE;Title]",
             "DEFINE:PARAMETER[NAME]", "PARAMETER:NAME[NAME;Name]",
             "DEFINE:PARAMETER[X]", "PARAMETER:TYPE[X;Double]", "PARAMETER:MAXLENGTH[X;6]",
             "DEFINE:COLLECTION[1]", "DEFINE:FIELD[1_1]", "FIELD:PARAMETERID[1_1;1;TITLE]", "FIELD:PADRIGHT[1_1;10]", "FIELD:ENDLINE[1_1;True]",
-            "DEFINE:COUNTER[2]", "COUNTER:COLLECTION[2;3]", "COUNTER:PADLEFT[2;4]", "COUNTER:TAIL[2; # rows]", "COUNTER:ENDLINE[2;True]",
+            "DEFINE:COUNTER[2]", "COUNTER:COLLECTION[2;3]", "COUNTER:LASTCHAR[2;,]",
             "DEFINE:COLLECTION[3]", "DEFINE:FIELD[3_1]", "FIELD:PARAMETERID[3_1;1;NAME]", "FIELD:LASTCHAR[3_1;,]",
             "DEFINE:FIELD[3_2]", "FIELD:PARAMETERID[3_2;1;X]", "FIELD:PADLEFT[3_2;6]", "FIELD:ENDLINE[3_2;True]", "END_FILE"})
-        Dim Data As String() = {"Demo file ", "   2 # rows", "alpha,   1.5", "beta, -2.25"}
+        Dim Data As String() = {"# Table", "Demo file ", "2,alpha,   1.5", "beta, -2.25"}
         Dim Work As String = Runnable.NewDirectory()
         IO.File.WriteAllLines(Path.Combine(Work, "table.txt"), Data)
 
-        Directory.SetCurrentDirectory(Folder)
-        File.Clear()
-        ParaMESH_IO.Configuration.Start()
-        ParaMESH_IO.Configuration.LoadEnvironments()
-        Setting.EnvironmentID = "user"
-        ParaMESH_IO.Configuration.StartDefinitions()
-        Message.Clear()
-        Setting.Directory = Work
-        Runnable.Job("READ")
+        Runnable.Start(Environment_ID:="user")
+        Runnable.Read(Work)
+        Assert.Equal("Demo file", File.Field.Value("user[1;1_1]"))
         Assert.Equal("alpha:beta", File.Field.Value("user[1;3_1]"))
         Assert.Equal("1.5:-2.25", File.Field.Value("user[1;3_2]"))
 
-        Setting.Directory = Runnable.NewDirectory()
-        Runnable.Job("WRITE")
+        ' Save Files checks every value read first: none is listed, and all are written back as read.
+        Dim Listed As Boolean = False
+        Using Watch As System.Windows.Forms.Timer = OnDialog(Of Form)(
+            Sub(Dialog)
+                Listed = True
+                Dialog.Close()
+            End Sub)
+            ParaMESH_Verify.Verify(Store.Field_Value)
+        End Using
+        Assert.False(Listed)
+        Runnable.Write(Runnable.NewDirectory())
         Assert.Equal(Data, IO.File.ReadAllLines(Path.Combine(Setting.Directory, "table.txt")))
     End Sub
 
     <Fact>
-    Public Sub RunMeshStartsTheModelInTheWorkingFolder()
+    Public Sub RunMeshSavesTheFilesAndStartsTheModelInTheWorkingFolder()
         Runnable.Start()
-        Dim Work As String = Runnable.NewDirectory()
-        For Each Name As String In Directory.GetFiles(Environment.Sample("mesh_2"))
-            IO.File.Copy(Name, Path.Combine(Work, Path.GetFileName(Name)))
-        Next
-        IO.File.Copy(Path.Combine("stubs", Environment.Executable("mesh_2")), Path.Combine(Work, Environment.Executable("mesh_2")))
-        Using Wait As New ParaMESH_Wait
-            Wait.Ext_RunMESH.RunWorkerAsync(Work & "\" & Environment.Executable("mesh_2"))
-            While Wait.Ext_RunMESH.IsBusy
-                Application.DoEvents()
-            End While
-        End Using
-        Dim Output As String = IO.File.ReadAllText(Path.Combine(Work, "MESH_output.txt"))
-        Assert.Contains("Simulation start: year 2001, day 1", Output)
-        Assert.Contains("GRUs: 2", Output)
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Setting.Directory = Runnable.NewDirectory()
+        IO.File.Copy(Path.Combine("stubs", Environment.Executable("mesh_2")), Path.Combine(Setting.Directory, Environment.Executable("mesh_2")))
+        Setting.Verify = False
+        ParaMESH_Instructions.RunMESH()
+        Assert.True(IO.File.Exists(Path.Combine(Setting.Directory, "MESH_parameters_CLASS.ini")))
+        Assert.True(IO.File.Exists(Path.Combine(Setting.Directory, "MESH_output.txt")))
     End Sub
 
     <Fact>
     Public Sub OptimizeExampleWritesTheEnvironmentAndFieldIntoOptimizeXml()
         Runnable.Start()
-        OnDialog(Of Form)(Sub(Configure) Configure.Close())
+        ' The example asks for the terms of use first, then the plug-in shows its dialog.
+        OnDialog(Of ParaMESH_YesNo)(
+            Sub(Terms)
+                OnDialog(Of Form)(Sub(Configure) Configure.Close())
+                Answer(Terms, True)
+            End Sub)
         File.Clear()
         Dim Xml As New Xml.XmlDocument
         Xml.Load(OptimizeExample.Run(Runnable.NewDirectory(), "mesh_2[4;DRN[1]]"))

@@ -9,11 +9,13 @@ Module Runnable
     Private Source As String = ""
 
     ''' <summary>
-    ''' Starts the program's stores as MyApplication_Startup does, without its dialogs: the
-    ''' configuration, the mesh_2 environment and the definitions from the plug-ins. The message
-    ''' texts are dropped afterwards so that CallWarning and CallYesNo show nothing.
+    ''' Starts the program's stores as MyApplication_Startup does: the configuration, the
+    ''' environment, the terms of use (accepted here), and the definitions from the plug-ins. An
+    ''' environment of a test's own, Environment_ID/Environment_ID.txt in the current folder, is
+    ''' defined beside mesh_2. The message texts are dropped afterwards so that CallWarning and
+    ''' CallYesNo show nothing.
     ''' </summary>
-    Public Sub Start(Optional ByVal KeepMessages As Boolean = False)
+    Public Sub Start(Optional ByVal KeepMessages As Boolean = False, Optional ByVal Environment_ID As String = "mesh_2")
         If Folder = "" Then
             Source = AppDomain.CurrentDomain.BaseDirectory
             Do Until IO.File.Exists(Path.Combine(Source, "out", "ParaMESH.exe"))
@@ -29,11 +31,15 @@ Module Runnable
         End If
         Directory.SetCurrentDirectory(Folder)
         ' The shipped settings, as a test may have rewritten them through Configuration.Close.
-        IO.File.Copy(Path.Combine(Source, "..", "ParaMESH_IO", "run", "ParaMESH_IO.txt"), "ParaMESH_IO.txt", True)
+        Dim Settings As New List(Of String)(IO.File.ReadAllLines(Path.Combine(Source, "..", "ParaMESH_IO", "run", "ParaMESH_IO.txt")))
+        If Environment_ID <> "mesh_2" Then Settings.Insert(Settings.Count - 1, "DEFINE:ENVIRONMENT[" & Environment_ID & ";./" & Environment_ID & "/" & Environment_ID & ".txt]")
+        IO.File.WriteAllLines("ParaMESH_IO.txt", Settings)
         File.Clear()
         ParaMESH_IO.Configuration.Start()
         ParaMESH_IO.Configuration.LoadEnvironments()
-        Setting.EnvironmentID = "mesh_2"
+        Setting.EnvironmentID = Environment_ID
+        OnDialog(Of ParaMESH_YesNo)(Sub(Terms) Answer(Terms, True))
+        ParaMESH_Terms.CheckConsent()
         ParaMESH_IO.Configuration.StartDefinitions()
         If Not KeepMessages Then Message.Clear()
     End Sub
@@ -78,14 +84,15 @@ End Module
 
 ''' <summary>
 ''' Answers the next modal dialog of type T as a user would: a timer on the test's thread ticks
-''' inside the dialog's own message loop, finds the dialog and runs the answer on it.
+''' inside the dialog's own message loop, finds the newest visible form of that type and runs the
+''' answer on it. Disposing the returned timer stops the wait for a dialog that need not come.
 ''' </summary>
 Module Dialogs
-    Public Sub OnDialog(Of T As Form)(ByVal Answer As Action(Of T))
+    Public Function OnDialog(Of T As Form)(ByVal Answer As Action(Of T)) As System.Windows.Forms.Timer
         Dim Clock As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Clock.Tick,
             Sub()
-                For Each Open As Form In Application.OpenForms
+                For Each Open As Form In Application.OpenForms.Cast(Of Form).Reverse()
                     If TypeOf Open Is T AndAlso Open.Visible Then
                         Clock.Stop()
                         Answer(CType(Open, T))
@@ -94,5 +101,14 @@ Module Dialogs
                 Next
             End Sub
         Clock.Start()
+        Return Clock
+    End Function
+
+    ''' <summary>
+    ''' Answers a ParaMESH_YesNo question as its Yes and No buttons do.
+    ''' </summary>
+    Public Sub Answer(ByVal Question As ParaMESH_YesNo, ByVal Yes As Boolean)
+        Question.Opt_Yes.Checked = Yes
+        Question.Close()
     End Sub
 End Module

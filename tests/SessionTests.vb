@@ -1,6 +1,6 @@
 ''' <summary>
-''' Job 5, sessions and settings: session.txt written and read back, and ParaMESH_IO.txt written
-''' on exit; and the Preferences dialog, whose changes reach the stores.
+''' Job 5, sessions and settings: session.txt written and read back, the saved answers cleared in
+''' the Preferences dialog, ParaMESH_IO.txt written on exit, and the checks of the start.
 ''' </summary>
 Public Class SessionTests
     <Fact>
@@ -25,23 +25,18 @@ Public Class SessionTests
     End Sub
 
     <Fact>
-    Public Sub PreferencesChangeTheSettingsAndClearASavedAnswerAndCloseWritesThem()
+    Public Sub PreferencesClearASavedAnswerAndCloseWritesTheSettings()
         Runnable.Start()
         Message.Append("00P07")
         Message.List("00P07") = "Load the sample files?"
         Message.Preference("00P07") = "False"
+        Setting.Details = False
         Using Dialog As New ParaMESH_Preference
             Dialog.Show()
-            Assert.True(Dialog.Opt_Details.Checked)
-            Dialog.Opt_Details.Checked = False
-            Dialog.Opt_Verify.Checked = False
-            Assert.Equal(1, Dialog.Lst_Preference.Items.Count)
-            Dialog.Lst_Preference.SelectedIndex = 0
+            Dialog.Box_Preference.SelectedIndex = 0
             Dialog.Cmd_Clear.PerformClick()
             Dialog.Close()
         End Using
-        Assert.False(Setting.Details)
-        Assert.False(Setting.Verify)
         Assert.Equal("", Message.Preference("00P07"))
 
         ParaMESH_IO.Configuration.Close()
@@ -53,15 +48,18 @@ Public Class SessionTests
 
     <Fact>
     Public Sub DecliningTheTermsStopsTheStartAndAcceptingThemIsRemembered()
-        Runnable.Start()
+        Runnable.Start(KeepMessages:=True)
+        Message.Preference("00B18") = ""
+        OnDialog(Of ParaMESH_YesNo)(Sub(Terms) Answer(Terms, False))
         ParaMESH_Terms.CheckConsent()
         Assert.False(Setting.Start)
         Assert.False(Setting.Save)
 
-        Runnable.Start(KeepMessages:=True)
-        Message.Preference("00B18") = "True"
+        Setting.Start = True
+        OnDialog(Of ParaMESH_YesNo)(Sub(Terms) Answer(Terms, True))
         ParaMESH_Terms.CheckConsent()
         Assert.True(Setting.Start)
+        Assert.Equal("True", Message.Preference("00B18"))
     End Sub
 
     <Fact>

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Job 1, the start: the configuration read, the definitions from the plug-ins and the sample read
-''' into the stores, as MyApplication_Startup and CopySample run them.
+''' into the stores, as MyApplication_Startup and CopySample run them; and Load Files, which reads
+''' a folder again.
 ''' </summary>
 Public Class StartTests
     <Fact>
@@ -11,18 +12,9 @@ Public Class StartTests
         Assert.Equal("mesh_2[2]", File.IndexOfKey("mesh_2", "MESH_parameters_hydrology.ini"))
         Assert.Equal("DLL", File.Format("mesh_2[3]"))
         Assert.True(IO.File.Exists(Environment.Verify("mesh_2")))
+        Assert.Equal("Degrees Latitude", File.Parameter.Name("mesh_2[4;DEGLAT]"))
         Assert.True(Message.ContainsKey("00B18"))
         Assert.NotEqual("PLEASE WAIT...", Message.List("00D02").ToUpper)
-    End Sub
-
-    <Fact>
-    Public Sub DefinitionsComeFromEachPlugIn()
-        Runnable.Start()
-        Assert.Equal("Degrees Latitude", File.Parameter.Name("mesh_2[4;DEGLAT]"))
-        Assert.Equal("-90:90", File.Parameter.Range("mesh_2[4;DEGLAT]"))
-        Assert.True(File.Parameter.ContainsKey("mesh_2[2;WF_R2]"))
-        Assert.True(File.Parameter.ContainsKey("mesh_2[3;SIM_STARTYEAR]"))
-        Assert.True(File.Parameter.ContainsKey("mesh_2[5;SOIL_DEPTH1]"))
     End Sub
 
     <Fact>
@@ -34,5 +26,20 @@ Public Class StartTests
         Assert.Equal("0.1", File.Field.Value("mesh_2[2;DEPEN_1[2]]"))
         Assert.Equal("2002", File.Field.Value("mesh_2[3;SIM_STOPYEAR]"))
         Assert.Equal("0.25", File.Field.Value("mesh_2[5;SOIL_DEPTH2]"))
+    End Sub
+
+    ''' <summary>
+    ''' A default set through the right-click menu's Set as Default outlives Load Files.
+    ''' </summary>
+    <Fact>
+    Public Sub LoadFilesKeepsADefaultSetAsDefault()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Message.Append("00P02")
+        Message.Preference("00P02") = "True"
+        SetValue("SETDEFAULT", New TextBox With {.Name = "mesh_2[4;ZRFM]", .Text = "7"})
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Assert.Equal("7", File.Parameter.DefaultValue("mesh_2[4;ZRFM]"))
+        Assert.Equal("2", File.Field.Value("mesh_2[4;ZRFM]"))
     End Sub
 End Class

@@ -44,7 +44,7 @@ Public Class VerifyTests
     End Sub
 
     <Fact>
-    Public Sub SoilLayersThatDoNotSumToTheSoilDepthAreListedTogether()
+    Public Sub SoilLayersThatDoNotSumToTheSoilDepthAreListedTogetherAndIgnoredOnesKept()
         Runnable.Start()
         Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
         Dim Listed As New List(Of String)
@@ -67,41 +67,101 @@ Public Class VerifyTests
         For Layer As Integer = 1 To 6
             Assert.Contains("mesh_2[5;SOIL_DEPTH" & Layer & "]", Listed)
             Assert.False(File.Field.Verify("mesh_2[5;SOIL_DEPTH" & Layer & "]"))
+            Assert.Equal("1.0", File.Field.Value("mesh_2[5;SOIL_DEPTH" & Layer & "]"))
         Next
         Assert.Contains("mesh_2[4;SDEP[1]]", Listed)
     End Sub
 
+    ''' <summary>
+    ''' The plug-in's sums pass when the values add up to their total, though the floating-point
+    ''' sum is a hair off: canopy fractions 0.29, 0.58 and 0.13 make one, and soil layers 0.1, 0.1,
+    ''' 1, 1, 0.7 and 1.2 make the sample's soil depth of 4.1.
+    ''' </summary>
     <Fact>
-    Public Sub SaveFilesVerifiesAndWritesTheSampleAndANewFolder()
+    Public Sub ValuesThatAddUpToTheirTotalPass()
         Runnable.Start()
         Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
-        For Each Name As String In New List(Of String)(File.Field.Keys.Cast(Of String))
-            File.Field.Modified(Name) = True
+        File.Field.Value("mesh_2[4;FCAN[1:2]]") = "0.29"
+        File.Field.Value("mesh_2[4;FCAN[1:3]]") = "0.58"
+        Dim Layers As String() = {"0.1", "0.1", "1", "1", "0.7", "1.2"}
+        For Layer As Integer = 2 To 6
+            File.Field.Value("mesh_2[5;SOIL_DEPTH" & Layer & "]") = Layers(Layer - 1)
         Next
-        ' The plug-in warns once that the blending height may be below the canopy; it is kept.
+        ' A list that comes is answered Ignore, as a user would, and noted.
+        Dim Listed As New List(Of String)
+        Dim Watch As System.Windows.Forms.Timer = Nothing
+        Watch = OnDialog(Of Verify_Range)(
+            Sub(List)
+                For Each Row As DataGridViewRow In List.Arr_CheckList.Rows
+                    Listed.Add(Row.Cells("Grd_FieldID").Value.ToString)
+                    Row.Cells("Grd_Ignore").Value = True
+                Next
+                List.Cmd_Continue.PerformClick()
+                Watch.Start()
+            End Sub)
+        For Each Checked As KeyValuePair(Of String, String) In {New KeyValuePair(Of String, String)("mesh_2[4;FCAN[1:1]]", "0.13"), New KeyValuePair(Of String, String)("mesh_2[5;SOIL_DEPTH1]", Layers(0))}
+            File.Field.Modified(Checked.Key) = True
+            ParaMESH_Verify.Verify(New Dictionary(Of String, String) From {{Checked.Key, Checked.Value}})
+        Next
+        Watch.Dispose()
+        Assert.Empty(Listed)
+        Assert.Equal("0.13", File.Field.Value("mesh_2[4;FCAN[1:1]]"))
+    End Sub
+
+    ''' <summary>
+    ''' In the GRU form's Fraction of Cover list, 0.13 entered in the first box lists every fraction
+    ''' of the GRU, as they must sum to one. The first, ignored, keeps 0.13; the second, accepted as
+    ''' 0.87, shows in its box at once.
+    ''' </summary>
+    <Fact>
+    Public Sub CanopyListKeepsTheIgnoredValueAndShowsTheAcceptedOne()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Dim Shown As String = ""
+        OnDialog(Of ParaMESH_Fields)(
+            Sub(Fields)
+                OnDialog(Of Verify_Range)(
+                    Sub(List)
+                        With List.Arr_CheckList
+                            For Row As Integer = 0 To .Rows.Count - 1
+                                Dim Accepted As Boolean = .Item("Grd_FieldID", Row).Value.ToString = "mesh_2[4;FCAN[1:2]]"
+                                .Item("Grd_Ignore", Row).Value = Not Accepted
+                                If Accepted Then .Item("Grd_NewValue", Row).Value = "0.87"
+                            Next
+                        End With
+                        List.Cmd_Continue.PerformClick()
+                    End Sub)
+                Dim First As TextBox = Fields.Panel.Controls.Find("mesh_2[4;FCAN[1:1]]", True).OfType(Of TextBox).First()
+                First.Text = "0.13"
+                ParaMESH_Forms.On_KeyDown(First, New KeyEventArgs(Keys.Enter))
+                Shown = Fields.Panel.Controls.Find("mesh_2[4;FCAN[1:2]]", True).OfType(Of TextBox).First().Text
+                Fields.Close()
+            End Sub)
+        LoadFields("mesh_2[4;FCAN]", File.Field.Keys.Cast(Of String).Where(Function(Key) Key.Contains("[4;FCAN[1:")).ToList(), True)
+        Assert.Equal("0.87", Shown)
+        Assert.Equal("0.87", File.Field.Value("mesh_2[4;FCAN[1:2]]"))
+        Assert.Equal("0.13", File.Field.Value("mesh_2[4;FCAN[1:1]]"))
+    End Sub
+
+    ''' <summary>
+    ''' Save Files checks every value read, answered here as the plug-in's one warning offers, and
+    ''' writes the four files into the working folder.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveFilesVerifiesAndWritesTheFourFiles()
+        Runnable.Start()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Setting.Directory = Runnable.NewDirectory()
         Dim Warning As String = ""
         OnDialog(Of Verify_Value)(
             Sub(Dialog)
                 Warning = Dialog.Box_Error.Text
                 Dialog.Cmd_Continue.PerformClick()
             End Sub)
-        ParaMESH_Verify.Verify(Store.Field_Value)
+        ParaMESH_Instructions.SaveFiles(True)
         Assert.Contains("vegetation height", Warning)
-        Dim Target As String = Runnable.NewDirectory()
-        Runnable.Write(Target)
-        Assert.Equal(4, Directory.GetFiles(Target).Length)
-        Assert.Contains("05Forest/FCAN/LAMX", IO.File.ReadAllText(Path.Combine(Target, "MESH_parameters_CLASS.ini")))
-
-        ' A new folder holds the plug-ins' defaults, several of which are empty: all are ignored.
-        Runnable.Read(Runnable.NewDirectory())
-        OnDialog(Of Verify_Range)(
-            Sub(Dialog)
-                Dialog.Arr_CheckList.Rows.Cast(Of DataGridViewRow).ToList.ForEach(Sub(Row) Row.Cells("Grd_Ignore").Value = True)
-                Dialog.Cmd_Continue.PerformClick()
-            End Sub)
-        ParaMESH_Verify.Verify(Store.Field_Value)
-        Runnable.Write(Setting.Directory)
         Assert.Equal(4, Directory.GetFiles(Setting.Directory).Length)
+        Assert.Contains("05Forest/FCAN/LAMX", IO.File.ReadAllText(Path.Combine(Setting.Directory, "MESH_parameters_CLASS.ini")))
     End Sub
 
     ''' <summary>
@@ -109,19 +169,18 @@ Public Class VerifyTests
     ''' suggested instead.
     ''' </summary>
     <Theory>
-    <InlineData("", "Double", "0:1", "Continuous", "does not exist.", "0")>
-    <InlineData("x", "Double", "0:1", "Continuous", "is not a number.", "0")>
-    <InlineData("5.25", "Integer", "0:10", "Continuous", "must be a whole number.", "5")>
-    <InlineData("5.00", "Integer", "0:10", "Continuous", "", "0")>
-    <InlineData("7.0", "Double", "1:2", "Continuous", "", "7")>
-    <InlineData("abcdefghij", "String", "", "No Range Set", "{10} characters long", "abcdefgh")>
-    <InlineData("11", "Double", "0:5:10", "Continuous", "less than or equal to {10}.", "0")>
-    <InlineData("3", "Integer", "1:2:4", "Discontinuous", "must equal {1}, {2} or {4}.", "0")>
-    <InlineData("4", "Integer", "1:2:4", "Discontinuous", "", "0")>
-    <InlineData("-1", "Double", "0", "Greater Than Or Equal To", "greater than or equal to {0}.", "0")>
-    <InlineData("9", "Double", "8", "Less Than Or Equal To", "less than or equal to {8}.", "0")>
-    Public Sub CheckGivesTheFirstFailingRule(ByVal Value As String, ByVal Type As String, ByVal Range As String, ByVal RangeSet As String, ByVal Expected As String, ByVal NewValue As String)
-        Dim Default_Value As String = If(Value = "7.0", "7", "0")
+    <InlineData("", "0", "Double", "0:1", "Continuous", "does not exist.", "0")>
+    <InlineData("x", "0", "Double", "0:1", "Continuous", "is not a number.", "0")>
+    <InlineData("5.25", "0", "Integer", "0:10", "Continuous", "must be a whole number.", "5")>
+    <InlineData("5.00", "0", "Integer", "0:10", "Continuous", "", "0")>
+    <InlineData("7.0", "7", "Double", "1:2", "Continuous", "", "7")>
+    <InlineData("abcdefghij", "0", "String", "", "No Range Set", "{10} characters long", "abcdefgh")>
+    <InlineData("11", "0", "Double", "0:5:10", "Continuous", "less than or equal to {10}.", "0")>
+    <InlineData("3", "0", "Integer", "1:2:4", "Discontinuous", "must equal {1}, {2} or {4}.", "0")>
+    <InlineData("4", "0", "Integer", "1:2:4", "Discontinuous", "", "0")>
+    <InlineData("-1", "0", "Double", "0", "Greater Than Or Equal To", "greater than or equal to {0}.", "0")>
+    <InlineData("9", "0", "Double", "8", "Less Than Or Equal To", "less than or equal to {8}.", "0")>
+    Public Sub CheckGivesTheFirstFailingRule(ByVal Value As String, ByVal Default_Value As String, ByVal Type As String, ByVal Range As String, ByVal RangeSet As String, ByVal Expected As String, ByVal NewValue As String)
         Dim Check As Reflection.MethodInfo = GetType(ParaMESH_Verify).GetMethod("Check", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
         Dim Result As Dictionary(Of String, String) = CType(Check.Invoke(Nothing, New Object() {Value, 8, Default_Value, Type, Range, RangeSet, "Bound", 0, "Field", 0}), Dictionary(Of String, String))
         If Expected = "" Then

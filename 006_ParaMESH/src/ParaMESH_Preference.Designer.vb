@@ -25,7 +25,7 @@ Partial Class ParaMESH_Preference
         Me.Opt_ShowHelp = New System.Windows.Forms.CheckBox()
         Me.Opt_LogScript = New System.Windows.Forms.CheckBox()
         Me.Gen_Preference = New System.Windows.Forms.Label()
-        Me.Lst_Preference = New System.Windows.Forms.ListBox()
+        Me.Box_Preference = New System.Windows.Forms.ListBox()
         Me.Cmd_Clear = New System.Windows.Forms.Button()
         Me.Cmd_Continue = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -83,14 +83,14 @@ Partial Class ParaMESH_Preference
         Me.Gen_Preference.Name = "Gen_Preference"
         Me.Gen_Preference.TabIndex = 5
         '
-        'Lst_Preference
+        'Box_Preference
         '
-        Me.Lst_Preference.Location = New System.Drawing.Point(12, 150)
-        Me.Lst_Preference.Size = New System.Drawing.Size(456, 130)
-        Me.Lst_Preference.HorizontalScrollbar = True
-        Me.Lst_Preference.IntegralHeight = False
-        Me.Lst_Preference.Name = "Lst_Preference"
-        Me.Lst_Preference.TabIndex = 6
+        Me.Box_Preference.Location = New System.Drawing.Point(12, 150)
+        Me.Box_Preference.Size = New System.Drawing.Size(456, 130)
+        Me.Box_Preference.HorizontalScrollbar = True
+        Me.Box_Preference.IntegralHeight = False
+        Me.Box_Preference.Name = "Box_Preference"
+        Me.Box_Preference.TabIndex = 6
         '
         'Cmd_Clear
         '
@@ -121,7 +121,7 @@ Partial Class ParaMESH_Preference
         Me.Controls.Add(Me.Opt_ShowHelp)
         Me.Controls.Add(Me.Opt_LogScript)
         Me.Controls.Add(Me.Gen_Preference)
-        Me.Controls.Add(Me.Lst_Preference)
+        Me.Controls.Add(Me.Box_Preference)
         Me.Controls.Add(Me.Cmd_Clear)
         Me.Controls.Add(Me.Cmd_Continue)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -139,7 +139,7 @@ Partial Class ParaMESH_Preference
     Friend WithEvents Opt_ShowHelp As System.Windows.Forms.CheckBox
     Friend WithEvents Opt_LogScript As System.Windows.Forms.CheckBox
     Friend WithEvents Gen_Preference As System.Windows.Forms.Label
-    Friend WithEvents Lst_Preference As System.Windows.Forms.ListBox
+    Friend WithEvents Box_Preference As System.Windows.Forms.ListBox
     Friend WithEvents Cmd_Clear As System.Windows.Forms.Button
     Friend WithEvents Cmd_Continue As System.Windows.Forms.Button
 End Class

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class ParaMESH_Preference
     ''' <summary>
-    ''' The message ID of each line of Lst_Preference, in the same order.
+    ''' The message ID of each line of Box_Preference, in the same order.
     ''' </summary>
     Private Preference_ID As New List(Of String)
 
@@ -18,7 +18,7 @@ Public Class ParaMESH_Preference
         For Each ID As String In Message.Keys
             If Message.Preference(ID) <> "" Then
                 Preference_ID.Add(ID)
-                Lst_Preference.Items.Add(Message.List(ID) & "  (" & Message.Preference(ID) & ")")
+                Box_Preference.Items.Add(Message.List(ID) & "  (" & Message.Preference(ID) & ")")
             End If
         Next
     End Sub
@@ -47,7 +47,7 @@ Public Class ParaMESH_Preference
     ''' Clears the selected saved answer, so its question is asked again.
     ''' </summary>
     Private Sub Cmd_Clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Clear.Click
-        With Lst_Preference
+        With Box_Preference
             If .SelectedIndex > -1 Then
                 Message.Preference(Preference_ID(.SelectedIndex)) = ""
                 Preference_ID.RemoveAt(.SelectedIndex)

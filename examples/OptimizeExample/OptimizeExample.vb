@@ -13,17 +13,22 @@ Public Module OptimizeExample
             Console.WriteLine("Usage: mono examples/OptimizeExample.exe WORKING_FOLDER [FIELD_ID]")
             Return 1
         End If
-        Console.WriteLine(Run(Args(0), If(Args.Length > 1, Args(1), "mesh_2[4;DRN[1]]")))
-        Return 0
+        Dim Written As String = Run(Args(0), If(Args.Length > 1, Args(1), "mesh_2[4;DRN[1]]"))
+        Console.WriteLine(Written)
+        Return If(Written = "", 1, 0)
     End Function
 
     ''' <summary>
-    ''' Returns the path of the optimize.xml written in Folder.
+    ''' Returns the path of the optimize.xml written in Folder, or "" when the terms of use are
+    ''' declined.
     ''' </summary>
     Public Function Run(ByVal Folder As String, ByVal Field_ID As String) As String
         ParaMESH_IO.Configuration.Start()
         ParaMESH_IO.Configuration.LoadEnvironments()
         Setting.EnvironmentID = "mesh_2"
+        ' As at the program's start, nothing runs before the terms of use are accepted.
+        ParaMESH_Terms.CheckConsent()
+        If Not Setting.Start Then Return ""
         ParaMESH_IO.Configuration.StartDefinitions()
         IO.Directory.CreateDirectory(Folder)
         For Each Name As String In IO.Directory.GetFiles(Environment.Sample(Setting.EnvironmentID))
