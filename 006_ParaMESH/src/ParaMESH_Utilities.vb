@@ -32,7 +32,8 @@ Module ParaMESH_Utilities
         ' Unknown fields, and parameter types other than DOUBLE and INTEGER, come back unchanged.
         If Not File.Field.ContainsKey(Field_ID) Then Return Value
         ' Each repeat of an ASCII collection is formatted on its own.
-        If SplitRepeats(Value, Field_ID).Length > 1 Then Return String.Join(":", SplitRepeats(Value, Field_ID).Select(Function(Repeat) FormatValue(Repeat, Field_ID)))
+        Dim Repeats As String() = SplitRepeats(Value, Field_ID)
+        If Repeats.Length > 1 Then Return String.Join(":", Repeats.Select(Function(Repeat) FormatValue(Repeat, Field_ID)))
 
         Dim Parameter_ID As String = File.Field.ParameterID(Field_ID)
         Select Case File.Parameter.Type(Parameter_ID).ToUpper
