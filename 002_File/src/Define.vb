@@ -519,14 +519,15 @@ Public Class Define
         Append(Key(File_ID, "SAND"), Name, _
                Description, Units, MaxLength, DefaultValue, Type, Range, RangeSet, Bound, Field)
         ' Field "Soil Layer" marks settings that the descriptions give one value per soil layer,
-        ' three layers in total. SAND, CLAY and ORGM are percentages, hence the range 0:100.
+        ' three layers in total. CLAY and ORGM are percentages, hence the range 0:100. SAND's range
+        ' also reaches down to the soil-type codes in its description.
         Name(Key(File_ID, "SAND")) = "Percent Sand Content"
         Description(Key(File_ID, "SAND")) = "The percent sand content for each of the three soil layers, or determines the type " & _
             "of soil layer being used; {-4.0} for an ice sheet, {-3.0} for impermeable rock, or {-2.0} for organic soils."
         MaxLength(Key(File_ID, "SAND")) = 10
         DefaultValue(Key(File_ID, "SAND")) = "42.5"
         Type(Key(File_ID, "SAND")) = "Double"
-        Range(Key(File_ID, "SAND")) = "0:100"
+        Range(Key(File_ID, "SAND")) = "-4:100"
         RangeSet(Key(File_ID, "SAND")) = "Continuous"
         Bound(Key(File_ID, "SAND")) = "GRU"
         Field(Key(File_ID, "SAND")) = "Soil Layer"
