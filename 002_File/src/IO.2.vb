@@ -91,6 +91,7 @@ Partial Public Class IO
                                         ' wrapped in a TargetInvocationException, so the message
                                         ' saved with 00A22 is the wrapper's message.
                                         List = Meth.Invoke(Stud, Args)
+                                        If Not IsNothing(List) Then Messages.AddRange(List)
                                     Catch ex As Exception
                                         SaveMessage("00A22", "Calling: " & Assem.ManifestModule.Name & ", " & ex.Message, Messages)
                                     End Try
