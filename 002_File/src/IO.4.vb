@@ -15,7 +15,7 @@ Partial Public Class IO
             SaveMessage("00A09", "Path: " & Path, Read)
         Else
             Try
-                Dim Reader As New System.IO.StreamReader(Path)
+                Using Reader As New System.IO.StreamReader(Path)
                 With Reader
                     ' Peek returns -1 only at the end of the stream, so blank lines are read
                     ' too and still count toward the fixed line positions.
@@ -30,6 +30,7 @@ Partial Public Class IO
                     Loop
                     .Close()
                 End With
+                End Using
             Catch ex As Exception
                 ' A failure part-way through reading can leave Temp partly filled. This
                 ' message makes Read non-empty, so none of those lines are parsed.
