@@ -27,7 +27,7 @@ Partial Public Class IO
         ' An empty list on return means the file was written. Each failure adds one entry through
         ' SaveMessage.
         Dim Messages As New List(Of SortedList)
-        Dim Swt As StreamWriter
+        Dim Swt As StreamWriter = Nothing
 
         ' index ends up holding the number of land classes. index_drn is a scratch value, and the
         ' other index_ variables are loop counters.
@@ -1149,6 +1149,12 @@ Partial Public Class IO
                     End With
                 Catch ex As Exception
                     SaveMessage("00A18", "Path: " & Path, Messages)
+                    If Not IsNothing(Swt) Then
+                        Try
+                            Swt.Close()
+                        Catch
+                        End Try
+                    End If
                 End Try
             End If
 
