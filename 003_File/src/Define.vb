@@ -62,8 +62,9 @@ Class Define
         Append(Key(File_ID, "DEPEN_1"), Name, Description, Units, MaxLength, DefaultValue, Type, Range, RangeSet, Bound, Field)
         Name.Item(Key(File_ID, "DEPEN_1")) = "Snow Limit"
         Description.Item(Key(File_ID, "DEPEN_1")) = "Snow limit per unit grid cell."
-        ' 10 matches the 10-character GRU columns in the grid. This parameter sets no units, so
-        ' Append leaves them empty.
+        ' 10 matches the 10-character GRU columns in the grid. The depth is in metres, as for the
+        ' ponding limits.
+        Units.Item(Key(File_ID, "DEPEN_1")) = "[m]"
         MaxLength.Item(Key(File_ID, "DEPEN_1")) = 10
         DefaultValue.Item(Key(File_ID, "DEPEN_1")) = "0.1"
         Type.Item(Key(File_ID, "DEPEN_1")) = "Double"
