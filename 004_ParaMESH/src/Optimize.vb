@@ -66,12 +66,12 @@ Public Class Optimize
 
                 ' GetAttribute returns an empty string for a missing attribute, which IsNumeric
                 ' rejects, so a missing or non-numeric bound falls back to the field's current
-                ' value, which must itself convert to Decimal.
+                ' value, held within the box's range, which must itself convert to Decimal.
                 With .Box_Lower
                     If OP_Child.HasAttribute("OP_Lower") And IsNumeric(OP_Child.GetAttribute("OP_Lower")) Then
                         .Value = Convert.ToDecimal(OP_Child.GetAttribute("OP_Lower"))
                     Else
-                        .Value = Convert.ToDecimal(Field_Value(Field_ID))
+                        .Value = Math.Min(.Maximum, Math.Max(.Minimum, Convert.ToDecimal(Field_Value(Field_ID))))
                     End If
                 End With
 
@@ -79,7 +79,7 @@ Public Class Optimize
                     If OP_Child.HasAttribute("OP_Upper") And IsNumeric(OP_Child.GetAttribute("OP_Upper")) Then
                         .Value = Convert.ToDecimal(OP_Child.GetAttribute("OP_Upper"))
                     Else
-                        .Value = Convert.ToDecimal(Field_Value(Field_ID))
+                        .Value = Math.Min(.Maximum, Math.Max(.Minimum, Convert.ToDecimal(Field_Value(Field_ID))))
                     End If
                 End With
 
