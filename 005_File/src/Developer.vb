@@ -260,7 +260,7 @@ Friend Class Developer
             Fixed(Obj_7_1)
             With Obj_7_1
                 .Text = " # Number of Output Grid Points"
-                .SetBounds(5 * W, (Obj_Index_Row + 2) * H, .Text.Length * H, H)
+                .SetBounds(5 * W, (Obj_Index_Row + 2) * H, .Text.Length * W, H)
             End With
             .Add(Obj_7_1)
 
