@@ -296,7 +296,7 @@ Public Class IO
                     Obj_Window = Nothing
 
                     'Read the value of the information
-                    If Temp_Name.ContainsKey(Select_Bound) Then
+                    If Temp_Name.ContainsKey(Select_Bound) And Not Temp_Value.ContainsKey(Select_Bound) Then
                         ' A flag is added only if it matches a known name, and it starts with an
                         ' empty value. Typed text that matches nothing adds nothing.
                         Me.SaveValue(File_ID, Select_Bound, "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn)
@@ -465,7 +465,7 @@ Public Class IO
                 ' zero-based point index used below.
                 For Obj_Position = 1 To Obj_Position_Max
                     Temp_OPT = "Grid Point " & Obj_Position.ToString
-                    If Temp_Value.ContainsKey("DEPEN_3[" & Obj_Position.ToString & "]") Then Temp_OPT = Temp_OPT & "(" & Temp_Value("DEPEN_3[" & Obj_Position.ToString & "]") & "]"
+                    If Temp_Value.ContainsKey("GRID_3[" & Obj_Position.ToString & "]") Then Temp_OPT = Temp_OPT & " (" & Temp_Value("GRID_3[" & Obj_Position.ToString & "]") & ")"
                     Bound_List.Add(Temp_OPT)
                 Next
 
@@ -602,7 +602,7 @@ Public Class IO
 
         Else
             Try
-                Dim FileIN As New StreamReader(Path)
+                Using FileIN As New StreamReader(Path)
 
                 With FileIN
                     Do While .Peek() > -1
@@ -615,6 +615,7 @@ Public Class IO
                     'Close the file
                     .Close()
                 End With
+                End Using
             Catch ex As Exception
                 Me.SaveMessage("00A18", "Path: " & Path, Read)
             End Try
@@ -986,7 +987,7 @@ Public Class IO
                 Try
                     ' Opening a StreamWriter on a path overwrites an existing file. Any failure
                     ' while writing is reported as 00A18.
-                    Dim FileOUT As New StreamWriter(Path)
+                    Using FileOUT As New StreamWriter(Path)
                     'Write the main body of the image from memory to the buffer file
                     With FileOUT
                         For Each Line_Ref In Lines
@@ -997,6 +998,7 @@ Public Class IO
                         'Close the file
                         .Close()
                     End With
+                    End Using
                 Catch ex As Exception
                     Me.SaveMessage("00A18", "Path: " & Path, Write)
                 End Try
