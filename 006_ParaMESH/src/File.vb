@@ -204,7 +204,7 @@ Friend Class File
 		Dim Header_Count As Integer
 		' The total is returned only when Nothing is passed explicitly.
 		If IsNothing(Environment_ID) Then Return Store.File_EnvironmentID.Count
-		Header_Count = 1
+		Header_Count = 0
 		For Each Header_a In Store.File_EnvironmentID.Keys
 			' This compares through the EnvironmentID property, so the test goes through the same
 			' lookup as any other read.
