@@ -57,7 +57,7 @@ Friend Class Message
                 Exit Sub
             End If
         End If
-        Store.Message_List.Item(Message_ID) = "Please wait..."
+        Store.Message_List.Item(Message_ID) = "Please Wait..."
         Store.Message_Preference.Item(Message_ID) = ""
     End Sub
 
