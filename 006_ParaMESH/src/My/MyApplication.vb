@@ -91,7 +91,7 @@ Namespace My
                                 .RootFolder = Global.System.Environment.SpecialFolder.Desktop
                                 .ShowDialog()
                                 If System.IO.Directory.Exists(.SelectedPath) = True Then
-                                    System.IO.Directory.Move(Environment.Restore(Setting.EnvironmentID), .SelectedPath)
+                                    My.Computer.FileSystem.CopyDirectory(Environment.Restore(Setting.EnvironmentID), .SelectedPath, True)
                                 End If
                             End With
                         End Using
@@ -196,7 +196,7 @@ Namespace My
         Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
 
             'Disable any active forms
-            MainForm.Enabled = False
+            If MainForm IsNot Nothing Then MainForm.Enabled = False
             ' Clearing Save stops the Shutdown handler from prompting or running CLOSE after a
             ' crash.
             Setting.Save = False
@@ -206,7 +206,7 @@ Namespace My
             ' ID.
             If Environment.ContainsKey(Setting.EnvironmentID) = True Then
                 'Create restore directory if needed
-                If System.IO.Directory.Exists(Environment.Restore(Setting.EnvironmentID)) = False Then _
+                If Environment.Restore(Setting.EnvironmentID).Length > 0 AndAlso System.IO.Directory.Exists(Environment.Restore(Setting.EnvironmentID)) = False Then _
                     System.IO.Directory.CreateDirectory(Environment.Restore(Setting.EnvironmentID))
 
                 'Save session if possible
