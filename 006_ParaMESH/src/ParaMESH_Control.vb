@@ -47,8 +47,8 @@ Partial Public Class ParaMESH_Control
     ''' Reloads only textboxes whose field is unmodified, so user edits are kept.
     ''' </summary>
     Public Sub RefreshText()
-        If Me.Controls.ContainsKey("Pnl_File") Then
-            For Each _Object In Me.Controls.Item("Pnl_File").Controls
+        If Me.Panel.Controls.ContainsKey("Pnl_File") Then
+            For Each _Object In Me.Panel.Controls.Item("Pnl_File").Controls
                 With TryCast(_Object, Control)
                     If TypeOf _Object Is TextBox Then
                         If File.Field.ContainsKey(.Name) Then
