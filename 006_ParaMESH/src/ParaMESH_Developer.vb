@@ -144,15 +144,15 @@ Public Class ParaMESH_Developer
             Showing = New ArrayList
 
             'Add all of the directories to a list of valid choices if they are not already in use.
-            If Message.ContainsKey("00E01") Then
-
                 For Each Directory In File.Keys
 
                     Showing.Add(File.Name(Directory))
 
                 Next
 
-                Box_Message.Text = Message.List("00E01")
+                If Message.ContainsKey("00E01") Then
+                    Box_Message.Text = Message.List("00E01")
+                End If
 
                 Dim Count As Integer
                 ' Removes the names of directories already open in a developer window. Matching is
@@ -187,8 +187,6 @@ Public Class ParaMESH_Developer
                     End If
 
                 End With
-
-            End If
 
         End If
 
