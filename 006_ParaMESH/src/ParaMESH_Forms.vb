@@ -1,5 +1,6 @@
 Module ParaMESH_Forms
     Private Forms_Tool As New List(Of ParaMESH_Tool) 'tool tip form
+    Private Fonts_Regular As New Dictionary(Of TextBox, Font) 'font shown before bold
 
     Public Sub SetClassic(ByRef Obj_Form As ParaMESH_Classic)
         Dim _EnvironmentID As String = Setting.EnvironmentID
@@ -335,6 +336,8 @@ Module ParaMESH_Forms
         Dim Box_Box As TextBox = CType(sender, TextBox)
         With Box_Box
             If .Name.Length = 0 Then Exit Sub
+            If Fonts_Regular.ContainsKey(Box_Box) Then Exit Sub
+            Fonts_Regular.Add(Box_Box, .Font)
             .Font = New Font(.Font, FontStyle.Bold)
         End With
     End Sub
@@ -373,7 +376,12 @@ Module ParaMESH_Forms
         Dim Box_Box As TextBox = CType(sender, TextBox)
         With Box_Box
             If .Name.Length = 0 Then Exit Sub
-            .Font = New Font(.Font, FontStyle.Regular)
+            If Fonts_Regular.ContainsKey(Box_Box) Then
+                Dim Font_Bold As Font = .Font
+                .Font = Fonts_Regular(Box_Box)
+                Fonts_Regular.Remove(Box_Box)
+                Font_Bold.Dispose()
+            End If
             'release forms
             If Forms_Tool.Count > 0 Then
                 ' Tooltips are closed from the end of the list, and the list is cleared
