@@ -116,7 +116,9 @@ Partial Public Class ParaMESH_Load
         '-------------------------------------------------------------------
 
         With Ext_BrowseDirectory
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                Exit Sub
+            End If
         End With
 
         With Box_DirectoryList
