@@ -2,10 +2,10 @@ Imports System.IO.Packaging
 
 Module ParaMESH_Package
     Public Sub Extract(ByVal Path As String)
-        Dim Pckg As Package = Package.Open(Path, IO.FileMode.Open, IO.FileAccess.Read)
+        Using Pckg As Package = Package.Open(Path, IO.FileMode.Open, IO.FileAccess.Read)
         ' Drops the extension to name the output folder, e.g. "C:\Work\Model.pkg" becomes
         ' "C:\Work\Model".
-        Dim NewPath As String = Path.Substring(0, Path.LastIndexOf("."))
+        Dim NewPath As String = IO.Path.ChangeExtension(Path, Nothing)
         If Not IO.Directory.Exists(NewPath) Then IO.Directory.CreateDirectory(NewPath)
         Dim Internal_Path As String
         For Each Part As PackagePart In Pckg.GetParts
@@ -13,11 +13,10 @@ Module ParaMESH_Package
             ' output folder.
             Internal_Path = Part.Uri.OriginalString.Substring(Part.Uri.OriginalString.IndexOf("/") + 1).Replace("/", "\")
             Dim DirPath As String = NewPath
-            For Each Dir As String In Internal_Path.Split("\".ToCharArray)
+            For Each Dir As String In IO.Path.GetDirectoryName(Internal_Path).Split("\".ToCharArray)
                 DirPath = DirPath & "\" & Dir
-                ' Segments containing a dot are taken to be the file name, so no folder is made
-                ' for them.
-                If Not IO.Directory.Exists(DirPath) And Not Dir.Contains(".") Then
+                ' Only the folder segments are walked, so no folder is made for the file name.
+                If Not IO.Directory.Exists(DirPath) Then
                     IO.Directory.CreateDirectory(DirPath)
                 End If
             Next
@@ -26,7 +25,12 @@ Module ParaMESH_Package
                 Dim ReaderStr As IO.Stream = Part.GetStream(IO.FileMode.Open, IO.FileAccess.Read)
                 Dim DataByte(CInt(ReaderStr.Length) - 1) As Byte
                 With ReaderStr
-                    .Read(DataByte, 0, DataByte.Length)
+                    Dim Offset As Integer = 0
+                    Dim Count As Integer
+                    Do
+                        Count = .Read(DataByte, Offset, DataByte.Length - Offset)
+                        Offset += Count
+                    Loop While Count > 0 AndAlso Offset < DataByte.Length
                     .Close()
                 End With
                 IO.File.WriteAllBytes(NewPath & "\" & Internal_Path, DataByte)
@@ -35,7 +39,7 @@ Module ParaMESH_Package
                 CallWarning("00A24", "File: " & Internal_Path & " in " & IO.Path.GetFileName(Path))
             End Try
         Next
-        Pckg.Close()
+        End Using
     End Sub
 
 End Module
