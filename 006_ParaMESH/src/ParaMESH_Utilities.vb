@@ -60,9 +60,9 @@ Module ParaMESH_Utilities
 
                         End If
 
-                        ' Drops the first '0' after the exponent marker, so "1.0E-05" becomes
+                        ' Drops a leading '0' of the exponent, so "1.0E-05" becomes
                         ' "1.0E-5".
-                        If Value.Contains("E"c) AndAlso Value.Substring(Value.IndexOf("E"c) + 1).Contains("0"c) Then
+                        If Value.Contains("E"c) AndAlso Value.Substring(Value.IndexOf("E"c) + 1).TrimStart("+"c, "-"c).StartsWith("0") Then
                             Value = Value.Remove(Value.IndexOf("0"c, Value.IndexOf("E"c) + 1), 1)
                         End If
 
@@ -72,11 +72,11 @@ Module ParaMESH_Utilities
 
                                 If Value.IndexOf("E"c) - Value.IndexOf("."c) - 1 > Value.Length - MaxLength Then
                                     If Convert.ToInt32(Value.Substring(Value.IndexOf("E"c) - (Value.Length - MaxLength), 1)) > 4 AndAlso Value.IndexOf("E"c) - Value.IndexOf("."c) - 1 > 0 Then
-                                        Value = Value.Insert(Value.IndexOf("."c) + 1, (Convert.ToInt32(Value.Substring(Value.IndexOf(".") + 1, Value.IndexOf("E"c) - Value.IndexOf("."c) - 1 - (Value.Length - MaxLength))) + 1).ToString)
+                                        Value = Convert.ToDouble(Value).ToString("0." & New String("0"c, Value.IndexOf("E"c) - Value.IndexOf("."c) - 1 - (Value.Length - MaxLength)) & "E+0")
                                     End If
                                     ' Cuts the overflow from the end of the mantissa: with
                                     ' MaxLength 8, "1.23411E-5" becomes "1.234E-5".
-                                    Value = Value.Remove(Value.IndexOf("E"c) - (Value.Length - MaxLength), Value.Length - MaxLength)
+                                    If Value.Length > MaxLength Then Value = Value.Remove(Value.IndexOf("E"c) - (Value.Length - MaxLength), Value.Length - MaxLength)
                                 End If
                             Else
                                 If Value.IndexOf("."c) < MaxLength - 1 Then
