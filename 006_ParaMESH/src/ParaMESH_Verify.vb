@@ -107,7 +107,7 @@ Friend Module ParaMESH_Verify
                         ' dictionaries go by reference, so the add-in can add, change or
                         ' remove errors and suggested values. Bound and Field go in as copies.
                         Dim Parameters() As Object = {Error_Obj, NewValue_Obj, FieldID, Save_Obj,
-                                                      Store.Field_Value, Store.Field_ShowWarn, Parameter.DefaultValue(FieldID), Bound, Field}
+                                                      Store.Field_Value, Store.Field_ShowWarn, Parameter.DefaultValue(EmbeddedID), Bound, Field}
                         ' This is set before the invoke, and the array holds the same
                         ' dictionary, so the add-in sees the current field in Save_Obj.
                         Save_Obj(FieldID) = Obj_Values(FieldID)
@@ -163,6 +163,14 @@ Friend Module ParaMESH_Verify
 
         'Loop
         If Error_Obj.Count = 1 Then
+            For Each FieldID As String In Verify_Store.Keys
+                ' Fields without errors are committed now, before the store is cleared.
+                If Error_Obj.ContainsKey(FieldID) = False Then
+                    Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
+                    Field.Modified(FieldID) = False
+                End If
+            Next
+
             ' Only one key is iterated, so the recursive Verify below, which clears
             ' Verify_Store, runs once here.
             For Each FieldID In Error_Obj.Keys
@@ -429,7 +437,7 @@ Friend Module ParaMESH_Verify
                         'Specify error message
                         Output += "is not a number.  Check that the value is a valid whole number."
 
-                    ElseIf Value.Contains(".") = True And Convert.ToInt32(Value.Substring(Value.IndexOf(".") + 1)) <> 0 Then
+                    ElseIf Value.Contains(".") = True AndAlso Value.Substring(Value.IndexOf(".") + 1).Trim().TrimEnd("0"c).Length > 0 Then
                         'Specify error message
                         Output += "must be a whole number."
 
