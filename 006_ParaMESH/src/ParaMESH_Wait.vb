@@ -83,7 +83,7 @@ Public Class ParaMESH_Wait
     Private Sub Ext_RunMESH_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Ext_RunMESH.DoWork
         If IO.File.Exists(e.Argument.ToString) Then
             Try
-                Dim AppDetails As New Process
+                Using AppDetails As New Process
                 With AppDetails
                     With .StartInfo
                         ' Started by its full path with its own folder as working directory, so
@@ -97,6 +97,7 @@ Public Class ParaMESH_Wait
                         System.Windows.Forms.Application.DoEvents()
                     Loop
                 End With
+                End Using
             Catch ex As Exception
                 ParaMESH_Main.CallWarning("00A34", IO.Path.GetFileName(e.Argument.ToString) & ": " & ex.Message)
             End Try
