@@ -56,6 +56,7 @@ Public Class Verify_Range
             Box_Description.Visible = .Checked
             Lbl_Units.Visible = .Checked
             Box_Units.Visible = .Checked
+            If .Checked Then Arr_CheckList_SelectionChanged(Arr_CheckList, System.EventArgs.Empty)
         End With
     End Sub
 
