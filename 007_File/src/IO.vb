@@ -590,7 +590,7 @@ Public Class IO
 		' Returns:	Obj_Message			Message list, if emitted
 		'-------------------------------------------------------------------------------
 
-		Dim objReader As StreamReader
+		Dim objReader As StreamReader = Nothing
 		Dim arrText As New ArrayList()
 		Dim Obj_Message As New List(Of SortedList)
 
@@ -614,6 +614,8 @@ Public Class IO
 				End With
 			Catch ex As Exception
 				SaveMessage("00A18", "Path: " & Path, Obj_Message)
+			Finally
+				If Not IsNothing(objReader) Then objReader.Close()
 			End Try
 		End If
 
@@ -680,7 +682,7 @@ Public Class IO
 		' Returns:	Obj_Message			Message list, if emitted
 		'-------------------------------------------------------------------------------
 
-		Dim objWriter As StreamWriter
+		Dim objWriter As StreamWriter = Nothing
 		Dim arrText As New ArrayList()
 		Dim TMP_A As String = ""
 		Dim TXTValue As New Dictionary(Of String, String)		' Temporary value dictionary
@@ -729,6 +731,9 @@ Public Class IO
 			SoilDepth4 = 0.0
 			SoilDepth5 = 0.0
 			SoilDepth6 = 0.0
+			For Each TMP_Key As String In New String() {"SOIL_DEPTH1", "SOIL_DEPTH2", "SOIL_DEPTH3", "SOIL_DEPTH4", "SOIL_DEPTH5", "SOIL_DEPTH6"}
+				If Not TXTValue.ContainsKey(TMP_Key) Then TXTValue.Add(TMP_Key, "")
+			Next
 			If IsNumeric(TXTValue("SOIL_DEPTH1")) Then
 				SoilDepth1 = Convert.ToDouble(TXTValue("SOIL_DEPTH1"))
 			End If
@@ -830,6 +835,8 @@ Public Class IO
 					End With
 				Catch ex As Exception
 					SaveMessage("00A18", "Path: " & Path, Obj_Message)
+				Finally
+					If Not IsNothing(objWriter) Then objWriter.Close()
 				End Try
 			End If
 
