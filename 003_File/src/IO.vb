@@ -1079,7 +1079,8 @@ Public Class IO
             SaveMessage("00A09", "Path: " & Path, A_Message)
         Else
             Try
-                With New StreamReader(Path)
+                Using Reader As New StreamReader(Path)
+                With Reader
                     Do While .Peek() > -1
                         ' Padding every line to 24 characters lets the 5- and 8-character count
                         ' and value fields be cut from short or empty lines without throwing.
@@ -1089,6 +1090,7 @@ Public Class IO
                     Loop
                     .Close()
                 End With
+                End Using
             Catch ex As Exception
                 SaveMessage("00A18", "Path: " & Path, A_Message)
             End Try
@@ -1403,13 +1405,14 @@ Public Class IO
             If Not IsNothing(Record) Then
                 Try
                     ' StreamWriter(Path) replaces any existing file at that path.
-                    Dim OutputFile As New StreamWriter(Path)
+                    Using OutputFile As New StreamWriter(Path)
                     With OutputFile
                         For Each Obj_Line In Record
                             .WriteLine(Obj_Line)
                         Next
                         .Close()
                     End With
+                    End Using
                 Catch ex As Exception
                     SaveMessage("00A18", "Path: " & Path, A_Message)
                 End Try

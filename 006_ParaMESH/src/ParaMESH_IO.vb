@@ -300,7 +300,7 @@ Module ParaMESH_IO
             Try
                 ' Reading stops at the first line containing END_FILE in any case. Anything after
                 ' it is ignored.
-                Dim objReader As New StreamReader(Path)
+                Using objReader As New StreamReader(Path)
                 Do
                     Lines.Add(objReader.ReadLine())
                     If Lines(Lines.Count - 1).ToString.ToUpper.Contains("END_FILE") Then
@@ -308,6 +308,7 @@ Module ParaMESH_IO
                         Exit Do
                     End If
                 Loop
+                End Using
             Catch ex As Exception
                 ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
             End Try
@@ -1053,13 +1054,14 @@ Module ParaMESH_IO
             If Not IsNothing(Values) Then
                 Try
                     ' Opening a StreamWriter on the path replaces any existing contents.
-                    Dim objWriter As New StreamWriter(Path)
+                    Using objWriter As New StreamWriter(Path)
                     With objWriter
                         For Each ENT As String In Values
                             .WriteLine(ENT)
                         Next
                         .Close()
                     End With
+                    End Using
                 Catch ex As Exception
                     ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
                 End Try
@@ -1114,7 +1116,7 @@ Module ParaMESH_IO
                 Try
                     ' Lines are read until Peek reports the end of the file. A file with no lines
                     ' still adds one entry.
-                    Dim objReader As New StreamReader(Path)
+                    Using objReader As New StreamReader(Path)
                     Do
                         Reader.Add(objReader.ReadLine)
                         If objReader.Peek() = -1 Then
@@ -1122,6 +1124,7 @@ Module ParaMESH_IO
                             Exit Do
                         End If
                     Loop
+                    End Using
                 Catch ex As Exception
                     ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
                 End Try
@@ -1358,13 +1361,14 @@ Module ParaMESH_IO
                 '
                 If Not IsNothing(Values) Then
                     Try
-                        Dim objWriter As New System.IO.StreamWriter(Path)
+                        Using objWriter As New System.IO.StreamWriter(Path)
                         With objWriter
                             For Each ENT As String In Values
                                 .WriteLine(ENT)
                             Next
                             .Close()
                         End With
+                        End Using
                     Catch ex As Exception
                         ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
                     End Try

@@ -164,7 +164,7 @@ Friend Module ParaMESH_Main
                     If Opener.WaitForExit(5000) AndAlso Opener.ExitCode <> 0 Then CallWarning("00A15", "Path: " & Path)
                 End Using
             Else
-                Process.Start(Path)
+                Process.Start(Path)?.Dispose()
             End If
         Catch ex As Exception
             CallWarning("00A15", "Path: " & Path)
