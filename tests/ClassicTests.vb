@@ -38,6 +38,9 @@ Public Class ClassicTests
         Dim Box As New TextBox With {.Name = "mesh_2[4;GRU[2]]", .Text = "Wetland"}
         Setting.Verify = False
         Assert.Equal("Wetland", SetValue("SAVE", Box))
+        ' A double keeps its exponent, and one cut to the field's width is rounded.
+        Assert.Equal("1.0E+20", SetValue("SAVE", New TextBox With {.Name = "mesh_2[2;DEPEN_1[1]]", .Text = "1E+20"}))
+        Assert.Equal("2.0E-5", SetValue("SAVE", New TextBox With {.Name = "mesh_2[2;WF_R2[1]]", .Text = "0.0000199996"}))
         Dim Target As String = Runnable.NewDirectory()
         Setting.Directory = Target
         ParaMESH_IO.Files.DLL.Write("mesh_2[4]")

@@ -73,5 +73,15 @@ Public Class RunTests
         Assert.Equal(4, Xml.SelectNodes("/paramesh/system/environment/file").Count)
         Assert.Equal("MESH_parameters_CLASS.ini", Xml.SelectSingleNode("//file[@id='mesh_2[4]']/@name").Value)
         Assert.NotNull(Xml.SelectSingleNode("/paramesh/optimize/var[@OP_FieldID='mesh_2[4;DRN[1]]']"))
+        ' A field whose value lies above the bounds' 100, as the sample's longitude 255.2 does,
+        ' opens the dialog with its bounds at 100.
+        OnDialog(Of ParaMESH_YesNo)(
+            Sub(Terms)
+                OnDialog(Of Form)(Sub(Configure) Configure.Close())
+                Answer(Terms, True)
+            End Sub)
+        File.Clear()
+        Xml.Load(OptimizeExample.Run(Runnable.NewDirectory(), "mesh_2[4;DEGLON]"))
+        Assert.Equal("100", Xml.SelectSingleNode("//var[@OP_FieldID='mesh_2[4;DEGLON]']/@OP_Upper").Value)
     End Sub
 End Class

@@ -173,6 +173,7 @@ Public Class VerifyTests
     <InlineData("x", "0", "Double", "0:1", "Continuous", "is not a number.", "0")>
     <InlineData("5.25", "0", "Integer", "0:10", "Continuous", "must be a whole number.", "5")>
     <InlineData("5.00", "0", "Integer", "0:10", "Continuous", "", "0")>
+    <InlineData("5.", "0", "Integer", "0:10", "Continuous", "", "0")>
     <InlineData("7.0", "7", "Double", "1:2", "Continuous", "", "7")>
     <InlineData("abcdefghij", "0", "String", "", "No Range Set", "{10} characters long", "abcdefgh")>
     <InlineData("11", "0", "Double", "0:5:10", "Continuous", "less than or equal to {10}.", "0")>
