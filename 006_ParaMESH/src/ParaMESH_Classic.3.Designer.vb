@@ -1,4 +1,0 @@
-Partial Class ParaMESH_Classic
-    Inherits System.Windows.Forms.Form
-
-End Class
