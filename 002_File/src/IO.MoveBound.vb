@@ -72,11 +72,11 @@ Partial Public Class IO
                             ' Catch as 00A31. A missing type or method skips the refresh without
                             ' any message.
                             Dim Assem As Reflection.Assembly = Reflection.Assembly.LoadFrom(System.IO.Directory.GetCurrentDirectory & "\mesh_2\subroutines\HydrologyINI.dll")
-                            Dim Studs As Type = Assem.GetType("File.IO")
-                            If Not IsNothing(Studs) Then
-                                Dim Meth As System.Reflection.MethodInfo = Studs.GetMethod("MoveBound")
+                            Dim IO_Type As Type = Assem.GetType("File.IO")
+                            If Not IsNothing(IO_Type) Then
+                                Dim Meth As System.Reflection.MethodInfo = IO_Type.GetMethod("MoveBound")
                                 If Not IsNothing(Meth) Then
-                                    Dim Stud As Object = Activator.CreateInstance(Studs)
+                                    Dim IO_Object As Object = Activator.CreateInstance(IO_Type)
                                     ' The order and count of these arguments must match the
                                     ' MoveBound signature, with 13 parameters and Source and
                                     ' Target both -1. The dictionaries are passed as references,
@@ -90,7 +90,7 @@ Partial Public Class IO
                                         ' Exceptions raised inside the invoked method arrive
                                         ' wrapped in a TargetInvocationException, so the message
                                         ' saved with 00A22 is the wrapper's message.
-                                        List = Meth.Invoke(Stud, Args)
+                                        List = Meth.Invoke(IO_Object, Args)
                                         If Not IsNothing(List) Then Messages.AddRange(List)
                                     Catch ex As Exception
                                         SaveMessage("00A22", "Calling: " & Assem.ManifestModule.Name & ", " & ex.Message, Messages)

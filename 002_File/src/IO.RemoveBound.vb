@@ -61,8 +61,8 @@ Partial Public Class IO
         Dim Temp_Name As New Dictionary(Of String, String)
         Dim GRU_COUNT As Integer = 0
         Dim Temp_Key As String
-        Dim CLASSW As Integer
-        Dim OBS As String
+        Dim GRU_Number As Integer
+        Dim GRU_Label As String
         Dim Index As Integer
 
         ' Any key that contains File_ID without its last character is collected, because Contains
@@ -95,9 +95,9 @@ Partial Public Class IO
                 ' non-numeric text inside the brackets.
                 For Each Key As String In Temp_Value.Keys
                     If Key.Contains("DRN") = True Then
-                        CLASSW = Convert.ToInt32(Key.Substring(Key.IndexOf("[") + 1, (Key.LastIndexOf("]") - Key.IndexOf("[")) - 1))
-                        If CLASSW > GRU_COUNT Then
-                            GRU_COUNT = CLASSW
+                        GRU_Number = Convert.ToInt32(Key.Substring(Key.IndexOf("[") + 1, (Key.LastIndexOf("]") - Key.IndexOf("[")) - 1))
+                        If GRU_Number > GRU_COUNT Then
+                            GRU_COUNT = GRU_Number
                         End If
                     End If
                 Next
@@ -109,13 +109,13 @@ Partial Public Class IO
                     For Index = 1 To GRU_COUNT
                         ' Builds labels like "GRU 2 (name)", where name is the value of GRU[2] and
                         ' is added only when that value is non-empty.
-                        OBS = "GRU " & Index.ToString
+                        GRU_Label = "GRU " & Index.ToString
                         If Temp_Value.ContainsKey("GRU[" & CStr(Index) & "]") = True Then
                             If Temp_Value("GRU[" & CStr(Index) & "]").Length > 0 Then
-                                OBS &= " (" & Temp_Value("GRU[" & CStr(Index) & "]") & ")"
+                                GRU_Label &= " (" & Temp_Value("GRU[" & CStr(Index) & "]") & ")"
                             End If
                         End If
-                        GRU_Array.Add(OBS)
+                        GRU_Array.Add(GRU_Label)
                     Next
 
                     If GRU_Array.Count > 0 Then

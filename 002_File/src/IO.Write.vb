@@ -17,17 +17,17 @@ Partial Public Class IO
                           ByVal Name As Dictionary(Of String, String)) _
                           As List(Of SortedList)
 
-        ' Kvrst collects every output line in file order. Nothing touches the disk until all
+        ' Output_Lines collects every output line in file order. Nothing touches the disk until all
         ' records are built, so an exception while building leaves any existing file as it was.
-        Dim Kvrst As New ArrayList
-        Dim Atmp As String
-        Dim Vtmp As String
+        Dim Output_Lines As New ArrayList
+        Dim Line_Text As String
+        Dim Value_Text As String
         Dim Good_Value As New Dictionary(Of String, String)
         Dim Good_Name As New Dictionary(Of String, String)
         ' An empty list on return means the file was written. Each failure adds one entry through
         ' SaveMessage.
         Dim Messages As New List(Of SortedList)
-        Dim Swt As StreamWriter = Nothing
+        Dim Writer As StreamWriter = Nothing
 
         ' index ends up holding the number of land classes. index_drn is a scratch value, and the
         ' other index_ variables are loop counters.
@@ -54,8 +54,8 @@ Partial Public Class IO
         Dim index_thic As Integer
         Dim index_drn As Integer
 
-        Atmp = ""
-        Vtmp = ""
+        Line_Text = ""
+        Value_Text = ""
         index = 0
 
         ' File exist.
@@ -110,19 +110,19 @@ Partial Public Class IO
                 ' PadRight pads but never cuts. A title over 70 characters pushes the record
                 ' number past columns 75-76 and shifts the fixed layout. NAME and PLACE follow the
                 ' same rule.
-                Vtmp = "  " & Good_Value("TITLE").PadRight(70)
+                Value_Text = "  " & Good_Value("TITLE").PadRight(70)
             Else
                 ' With no title the body is 72 blanks, so the record still has its number in the
                 ' same columns.
-                Vtmp = "".PadRight(72)
+                Value_Text = "".PadRight(72)
             End If
 
             ' Create Record
-            Atmp = Vtmp
+            Line_Text = Value_Text
             ' Every record keeps its body in columns 1 to 72, then two spaces, then the two-digit
             ' record number in columns 75-76. That makes 72 + 4 = 76 characters.
-            Atmp = Atmp.PadRight(72) & "  01"
-            Kvrst.Add(Atmp)
+            Line_Text = Line_Text.PadRight(72) & "  01"
+            Output_Lines.Add(Line_Text)
 
 #End Region
 
@@ -133,15 +133,15 @@ Partial Public Class IO
 
             ' Find Value in MESH Parameters (NAME).
             If Good_Value.ContainsKey("NAME") = True Then
-                Vtmp = "  " & Good_Value("NAME").PadRight(70)
+                Value_Text = "  " & Good_Value("NAME").PadRight(70)
             Else
-                Vtmp = "".PadRight(72)
+                Value_Text = "".PadRight(72)
             End If
 
             ' Create Record
-            Atmp = Vtmp
-            Atmp = Atmp.PadRight(72) & "  02"
-            Kvrst.Add(Atmp)
+            Line_Text = Value_Text
+            Line_Text = Line_Text.PadRight(72) & "  02"
+            Output_Lines.Add(Line_Text)
 
 #End Region
 
@@ -152,15 +152,15 @@ Partial Public Class IO
 
             ' Find Value in MESH Parameters (PLACE).
             If Good_Value.ContainsKey("PLACE") = True Then
-                Vtmp = "  " & Good_Value("PLACE").PadRight(70)
+                Value_Text = "  " & Good_Value("PLACE").PadRight(70)
             Else
-                Vtmp = "".PadRight(72)
+                Value_Text = "".PadRight(72)
             End If
 
             ' Create Record
-            Atmp = Vtmp
-            Atmp = Atmp.PadRight(72) & "  03"
-            Kvrst.Add(Atmp)
+            Line_Text = Value_Text
+            Line_Text = Line_Text.PadRight(72) & "  03"
+            Output_Lines.Add(Line_Text)
 
 #End Region
 
@@ -173,72 +173,72 @@ Partial Public Class IO
             If Good_Value.ContainsKey("DEGLAT") = True Then
                 ' PadLeft right-justifies each value in its field without cutting it. A value
                 ' wider than 10 characters shifts every later field in the record.
-                Vtmp = Good_Value("DEGLAT").PadLeft(10)
+                Value_Text = Good_Value("DEGLAT").PadLeft(10)
             Else
-                Vtmp = "0.0".PadLeft(10)
+                Value_Text = "0.0".PadLeft(10)
             End If
 
             ' Create Record
-            Atmp = Vtmp
+            Line_Text = Value_Text
 
             ' Find Value in MESH Parameters (DEGLON).
             If Good_Value.ContainsKey("DEGLON") = True Then
-                Vtmp = Good_Value("DEGLON").PadLeft(10)
+                Value_Text = Good_Value("DEGLON").PadLeft(10)
             Else
-                Vtmp = "0.0".PadLeft(10)
+                Value_Text = "0.0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (ZRFM).
             If Good_Value.ContainsKey("ZRFM") = True Then
-                Vtmp = Good_Value("ZRFM").PadLeft(10)
+                Value_Text = Good_Value("ZRFM").PadLeft(10)
             Else
-                Vtmp = "0.0".PadLeft(10)
+                Value_Text = "0.0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (ZRFH).
             If Good_Value.ContainsKey("ZRFH") = True Then
-                Vtmp = Good_Value("ZRFH").PadLeft(10)
+                Value_Text = Good_Value("ZRFH").PadLeft(10)
             Else
-                Vtmp = "0.0".PadLeft(10)
+                Value_Text = "0.0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (ZBLD).
             If Good_Value.ContainsKey("ZBLD") = True Then
-                Vtmp = Good_Value("ZBLD").PadLeft(10)
+                Value_Text = Good_Value("ZBLD").PadLeft(10)
             Else
-                Vtmp = "0.0".PadLeft(10)
+                Value_Text = "0.0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (GC).
             If Good_Value.ContainsKey("GC") = True Then
-                Vtmp = Good_Value("GC").PadLeft(7)
+                Value_Text = Good_Value("GC").PadLeft(7)
             Else
-                Vtmp = "0.0".PadLeft(7)
+                Value_Text = "0.0".PadLeft(7)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (ILW).
             If Good_Value.ContainsKey("ILW") = True Then
-                Vtmp = Good_Value("ILW").PadLeft(5)
+                Value_Text = Good_Value("ILW").PadLeft(5)
             Else
                 ' ILW and GRID default to 1; the other fields in this record default to 0.0.
-                Vtmp = "1".PadLeft(5)
+                Value_Text = "1".PadLeft(5)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (GRID).
             If Good_Value.ContainsKey("GRID") = True Then
                 ' The field widths here add up to 5 x 10 + 7 + 5 + 5 = 67 columns. The class count
                 ' appended below adds 5 more, filling exactly 72 columns before the record number.
-                Vtmp = Good_Value("GRID").PadLeft(5)
+                Value_Text = Good_Value("GRID").PadLeft(5)
             Else
-                Vtmp = "1".PadLeft(5)
+                Value_Text = "1".PadLeft(5)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
 #End Region
 
@@ -270,11 +270,11 @@ Partial Public Class IO
             Next
 
             ' Create Record
-            Atmp = Atmp & index.ToString.PadLeft(5)
+            Line_Text = Line_Text & index.ToString.PadLeft(5)
             ' Record 4 ends with the class count found above. Records 5 to 19 are then written
             ' once for each class up to that count.
-            Atmp = Atmp.PadRight(72) & "  04"
-            Kvrst.Add(Atmp)
+            Line_Text = Line_Text.PadRight(72) & "  04"
+            Output_Lines.Add(Line_Text)
 
             ' Record 5 Loop
             '----------------------------
@@ -283,7 +283,7 @@ Partial Public Class IO
                 ' lx counts from 0, but the parameter keys count from 1, so class lx reads keys
                 ' such as FCAN[lx+1:1] to FCAN[lx+1:5]. Each pass adds 15 records, so n classes
                 ' give 8 + 15n lines in the file. For example, 2 classes give 38 lines.
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters FCAN[lx,:]
                 '-----------------------------
@@ -293,13 +293,13 @@ Partial Public Class IO
                     "FCAN[" & (lx + 1).ToString & ":" & (index_fc + 1).ToString & "]") = True Then
                         ' Five FCAN fields and four LAMX fields of 8 columns each fill 40 + 32 =
                         ' 72 columns, so the record number comes right after them.
-                        Vtmp = Good_Value("FCAN[" & (lx + 1).ToString & ":" & (index_fc + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("FCAN[" & (lx + 1).ToString & ":" & (index_fc + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Parameters LAMX[lx,:]
@@ -308,17 +308,17 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (LAMX).
                     If Good_Value.ContainsKey _
                     ("LAMX[" & (lx + 1).ToString & ":" & (index_lx + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("LAMX[" & (lx + 1).ToString & ":" & (index_lx + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("LAMX[" & (lx + 1).ToString & ":" & (index_lx + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  05"
+                Line_Text = Line_Text.PadRight(72) & "  05"
 
                 ' Parameters
                 '----------------------------
@@ -329,24 +329,24 @@ Partial Public Class IO
                     ' The GRU text is appended after the record number, with no padding and no
                     ' width limit. If GRU is missing, only the "/FCAN/LAMX" label follows the
                     ' number.
-                    Vtmp = Good_Value("GRU[" & (lx + 1).ToString & "]")
+                    Value_Text = Good_Value("GRU[" & (lx + 1).ToString & "]")
                 Else
-                    Vtmp = ""
+                    Value_Text = ""
                 End If
 
                 ' Create Record
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
                 ' Unlike the labels of records 6 to 19, this one starts with "/" and is joined
                 ' straight onto the GRU text.
-                Atmp = Atmp & "/FCAN/LAMX"
+                Line_Text = Line_Text & "/FCAN/LAMX"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 6
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters LNZ0[lx,:]
                 '-----------------------------
@@ -356,13 +356,13 @@ Partial Public Class IO
                     "LNZ0[" & (lx + 1).ToString & ":" & (index_lz + 1).ToString & "]") = True Then
                         ' Five LNZ0 and four LAMN fields of 8 fill 72 columns. Records 7 and 8
                         ' keep the same five-plus-four layout.
-                        Vtmp = Good_Value("LNZ0[" & (lx + 1).ToString & ":" & (index_lz + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("LNZ0[" & (lx + 1).ToString & ":" & (index_lz + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Parameters LAMN[lx,:]
@@ -371,25 +371,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (LAMN).
                     If Good_Value.ContainsKey( _
                     "LAMN[" & (lx + 1).ToString & ":" & (index_lm + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("LAMN[" & (lx + 1).ToString & ":" & (index_lm + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("LAMN[" & (lx + 1).ToString & ":" & (index_lm + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  06" & "LNZ0/LAMN"
+                Line_Text = Line_Text.PadRight(72) & "  06" & "LNZ0/LAMN"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 7
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters ALVC[lx,:]
                 '-----------------------------
@@ -397,13 +397,13 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (ALVC).
                     If Good_Value.ContainsKey( _
                     "ALVC[" & (lx + 1).ToString & ":" & (index_alvc + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("ALVC[" & (lx + 1).ToString & ":" & (index_alvc + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("ALVC[" & (lx + 1).ToString & ":" & (index_alvc + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Parameters CMAS[lx,:]
@@ -412,25 +412,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (CMAS).
                     If Good_Value.ContainsKey( _
                     "CMAS[" & (lx + 1).ToString & ":" & (index_aa + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("CMAS[" & (lx + 1).ToString & ":" & (index_aa + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("CMAS[" & (lx + 1).ToString & ":" & (index_aa + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  07" & "ALVC/CMAS"
+                Line_Text = Line_Text.PadRight(72) & "  07" & "ALVC/CMAS"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 8
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters ALIC[lx,:]
                 '-----------------------------
@@ -438,13 +438,13 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (ALIC).
                     If Good_Value.ContainsKey( _
                     "ALIC[" & (lx + 1).ToString & ":" & (index_alic + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("ALIC[" & (lx + 1).ToString & ":" & (index_alic + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("ALIC[" & (lx + 1).ToString & ":" & (index_alic + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Parameters ROOT[lx,:]
@@ -453,25 +453,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (ROOT).
                     If Good_Value.ContainsKey( _
                     "ROOT[" & (lx + 1).ToString & ":" & (index_root + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("ROOT[" & (lx + 1).ToString & ":" & (index_root + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("ROOT[" & (lx + 1).ToString & ":" & (index_root + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  08" & "ALIC/ROOT"
+                Line_Text = Line_Text.PadRight(72) & "  08" & "ALIC/ROOT"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 9
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters RSMN[lx,:]
                 '-----------------------------
@@ -482,17 +482,17 @@ Partial Public Class IO
                         ' The layout is four values, one blank 8-column field, then four more: 32
                         ' + 8 + 32 = 72. The blank keeps the second group starting at column 41,
                         ' as in records 5 to 8. Records 10 and 11 use the same layout.
-                        Vtmp = Good_Value("RSMN[" & (lx + 1).ToString & ":" & (index_ra + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("RSMN[" & (lx + 1).ToString & ":" & (index_ra + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp & "".PadLeft(8)
+                Line_Text = Line_Text & "".PadLeft(8)
 
                 ' Parameters QA50[lx,:]
                 '-----------------------------
@@ -500,25 +500,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (QA50).
                     If Good_Value.ContainsKey( _
                     "QA50[" & (lx + 1).ToString & ":" & (index_rb + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("QA50[" & (lx + 1).ToString & ":" & (index_rb + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("QA50[" & (lx + 1).ToString & ":" & (index_rb + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  09" & "RSMN/QA50"
+                Line_Text = Line_Text.PadRight(72) & "  09" & "RSMN/QA50"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 10
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters VPDA[lx,:]
                 '-----------------------------
@@ -526,17 +526,17 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (VPDA).
                     If Good_Value.ContainsKey( _
                     "VPDA[" & (lx + 1).ToString & ":" & (index_vpda + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("VPDA[" & (lx + 1).ToString & ":" & (index_vpda + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("VPDA[" & (lx + 1).ToString & ":" & (index_vpda + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp & "".PadLeft(8)
+                Line_Text = Line_Text & "".PadLeft(8)
 
                 ' Parameters VPDB[lx,:]
                 '-----------------------------
@@ -544,25 +544,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (VPDB).
                     If Good_Value.ContainsKey( _
                     "VPDB[" & (lx + 1).ToString & ":" & (index_vpdb + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("VPDB[" & (lx + 1).ToString & ":" & (index_vpdb + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("VPDB[" & (lx + 1).ToString & ":" & (index_vpdb + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  10" & "VPDA/VPDB"
+                Line_Text = Line_Text.PadRight(72) & "  10" & "VPDA/VPDB"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 11
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters PSGA[lx,:]
                 '-----------------------------
@@ -570,17 +570,17 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (PSGA).
                     If Good_Value.ContainsKey( _
                     "PSGA[" & (lx + 1).ToString & ":" & (index_sga + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("PSGA[" & (lx + 1).ToString & ":" & (index_sga + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("PSGA[" & (lx + 1).ToString & ":" & (index_sga + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp & "".PadLeft(8)
+                Line_Text = Line_Text & "".PadLeft(8)
 
                 ' Parameters PSGB[lx,:]
                 '-----------------------------
@@ -588,20 +588,20 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (PSGB).
                     If Good_Value.ContainsKey( _
                     "PSGB[" & (lx + 1).ToString & ":" & (index_sgb + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("PSGB[" & (lx + 1).ToString & ":" & (index_sgb + 1).ToString & "]").PadLeft(8)
+                        Value_Text = Good_Value("PSGB[" & (lx + 1).ToString & ":" & (index_sgb + 1).ToString & "]").PadLeft(8)
                     Else
-                        Vtmp = "0.0".PadLeft(8)
+                        Value_Text = "0.0".PadLeft(8)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  11" & "PSGA/PSGB"
+                Line_Text = Line_Text.PadRight(72) & "  11" & "PSGA/PSGB"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 12
                 '=========================================================
@@ -613,45 +613,45 @@ Partial Public Class IO
                 If Good_Value.ContainsKey("DRN[" & (lx + 1).ToString & "]") = True Then
                     ' Four 8-column fields fill 32 columns, and PadRight then blanks the rest up
                     ' to 72.
-                    Vtmp = Good_Value("DRN[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("DRN[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
                 ' Assigning rather than appending starts this record fresh, replacing the text
                 ' left from record 11.
-                Atmp = Vtmp
+                Line_Text = Value_Text
 
                 ' Find Value in MESH Parameters (SDEP).
                 If Good_Value.ContainsKey("SDEP[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("SDEP[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("SDEP[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (FARE).
                 If Good_Value.ContainsKey("FARE[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("FARE[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("FARE[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
                     ' FARE alone defaults to 1.0; every other missing value in this record
                     ' defaults to 0.0.
-                    Vtmp = "1.0".PadLeft(8)
+                    Value_Text = "1.0".PadLeft(8)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (DDEN).
                 If Good_Value.ContainsKey("DDEN[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("DDEN[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("DDEN[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Create Record.
-                Atmp = Atmp.PadRight(72) & "  12" & "DRN/SDEP/FARE/DDEN"
+                Line_Text = Line_Text.PadRight(72) & "  12" & "DRN/SDEP/FARE/DDEN"
 
                 ' Create Record.
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 13
                 '=========================================================
@@ -663,51 +663,51 @@ Partial Public Class IO
                 If Good_Value.ContainsKey("XSLP[" & (lx + 1).ToString & "]") = True Then
                     ' Four parameter fields plus the class number give five 8-column fields, 40
                     ' columns.
-                    Vtmp = Good_Value("XSLP[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("XSLP[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
-                Atmp = Vtmp
+                Line_Text = Value_Text
 
                 ' Find Value in MESH Parameters (GRKF).
                 If Good_Value.ContainsKey("GRKF[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("GRKF[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("GRKF[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (WFSF).
                 If Good_Value.ContainsKey("WFSF[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("WFSF[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("WFSF[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (WFCI).
                 If Good_Value.ContainsKey("WFCI[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("WFCI[" & (lx + 1).ToString & "]").PadLeft(8)
+                    Value_Text = Good_Value("WFCI[" & (lx + 1).ToString & "]").PadLeft(8)
                 Else
-                    Vtmp = "0.0".PadLeft(8)
+                    Value_Text = "0.0".PadLeft(8)
                 End If
                 ' The fifth field of this record is always the 1-based class number. No GRU value
                 ' is looked up for it.
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Create Record. No GRU DEFAULT
-                Atmp = Atmp & (lx + 1).ToString.PadLeft(8)
+                Line_Text = Line_Text & (lx + 1).ToString.PadLeft(8)
 
                 ' Create Record.
-                Atmp = Atmp.PadRight(72) & "  13" & "XSLP/GRKF/WFSF/WFCI/GRU"
+                Line_Text = Line_Text.PadRight(72) & "  13" & "XSLP/GRKF/WFSF/WFCI/GRU"
 
                 ' Create Record.
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 14
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters SAND[lx,:]
                 '-----------------------------
@@ -717,25 +717,25 @@ Partial Public Class IO
                     "SAND[" & (lx + 1).ToString & ":" & (index_sand + 1).ToString & "]") = True Then
                         ' The soil records use 10-column fields, and three values fill 30 columns.
                         ' Records 15 and 16 are the same.
-                        Vtmp = Good_Value("SAND[" & (lx + 1).ToString & ":" & (index_sand + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("SAND[" & (lx + 1).ToString & ":" & (index_sand + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  14" & "SAND"
+                Line_Text = Line_Text.PadRight(72) & "  14" & "SAND"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 15
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters CLAY[lx,:]
                 '-----------------------------
@@ -743,25 +743,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (CLAY).
                     If Good_Value.ContainsKey( _
                     "CLAY[" & (lx + 1).ToString & ":" & (index_clay + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("CLAY[" & (lx + 1).ToString & ":" & (index_clay + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("CLAY[" & (lx + 1).ToString & ":" & (index_clay + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  15" & "CLAY"
+                Line_Text = Line_Text.PadRight(72) & "  15" & "CLAY"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 16
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters ORGM[lx,:]
                 '-----------------------------
@@ -769,25 +769,25 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (ORGM).
                     If Good_Value.ContainsKey( _
                     "ORGM[" & (lx + 1).ToString & ":" & (index_orgm + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("ORGM[" & (lx + 1).ToString & ":" & (index_orgm + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("ORGM[" & (lx + 1).ToString & ":" & (index_orgm + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Create Record
-                Atmp = Atmp.PadRight(72) & "  16" & "ORGM"
+                Line_Text = Line_Text.PadRight(72) & "  16" & "ORGM"
 
                 ' Create Record
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 17
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' Parameters TBAR[lx,:]
                 '-----------------------------
@@ -797,50 +797,50 @@ Partial Public Class IO
                     "TBAR[" & (lx + 1).ToString & ":" & (index_tbar + 1).ToString & "]") = True Then
                         ' Three TBAR fields plus TCAN, TSNO and TPND give six 10-column fields, 60
                         ' columns.
-                        Vtmp = Good_Value("TBAR[" & (lx + 1).ToString & ":" & (index_tbar + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("TBAR[" & (lx + 1).ToString & ":" & (index_tbar + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Find Value in MESH Parameters (TCAN).
                 If Good_Value.ContainsKey("TCAN[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("TCAN[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("TCAN[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (TSNO).
                 If Good_Value.ContainsKey("TSNO[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("TSNO[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("TSNO[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (TPND).
                 If Good_Value.ContainsKey("TPND[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("TPND[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("TPND[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Create Record.
-                Atmp = Atmp.PadRight(72) & "  17" & "TBAR/TCAN/TSNO/TPND"
+                Line_Text = Line_Text.PadRight(72) & "  17" & "TBAR/TCAN/TSNO/TPND"
 
                 ' Create Record.
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
 
                 ' Record 18
                 '=========================================================
 
-                Atmp = ""
+                Line_Text = ""
 
                 ' THLQ
                 '-----------------------------
@@ -850,11 +850,11 @@ Partial Public Class IO
                     "THLQ[" & (lx + 1).ToString & ":" & (index_thlq + 1).ToString & "]") = True Then
                         ' Three THLQ fields, three THIC fields and ZPND give seven 10-column
                         ' fields, 70 columns, leaving two blanks before column 72.
-                        Vtmp = Good_Value("THLQ[" & (lx + 1).ToString & ":" & (index_thlq + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("THLQ[" & (lx + 1).ToString & ":" & (index_thlq + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' THIC
@@ -863,28 +863,28 @@ Partial Public Class IO
                     ' Find Value in MESH Parameters (THIC).
                     If Good_Value.ContainsKey( _
                     "THIC[" & (lx + 1).ToString & ":" & (index_thic + 1).ToString & "]") = True Then
-                        Vtmp = Good_Value("THIC[" & (lx + 1).ToString & ":" & (index_thic + 1).ToString & "]").PadLeft(10)
+                        Value_Text = Good_Value("THIC[" & (lx + 1).ToString & ":" & (index_thic + 1).ToString & "]").PadLeft(10)
                     Else
-                        Vtmp = "0.0".PadLeft(10)
+                        Value_Text = "0.0".PadLeft(10)
                     End If
 
                     ' Create Record.
-                    Atmp = Atmp & Vtmp
+                    Line_Text = Line_Text & Value_Text
                 Next
 
                 ' Find Value in MESH Parameters (ZPND).
                 If Good_Value.ContainsKey("ZPND[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("ZPND[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("ZPND[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Create Record.
-                Atmp = Atmp.PadRight(72) & "  18" & "THLQ/THIC/ZPND"
+                Line_Text = Line_Text.PadRight(72) & "  18" & "THLQ/THIC/ZPND"
 
                 ' Create Record.
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
                 ' Record 19
                 '=========================================================
@@ -894,57 +894,57 @@ Partial Public Class IO
                 ' Find Value in MESH Parameters (RCAN).
                 If Good_Value.ContainsKey("RCAN[" & (lx + 1).ToString & "]") = True Then
                     ' Six 10-column fields fill 60 columns.
-                    Vtmp = Good_Value("RCAN[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("RCAN[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Vtmp
+                Line_Text = Value_Text
 
                 ' Find Value in MESH Parameters (SCAN).
                 If Good_Value.ContainsKey("SCAN[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("SCAN[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("SCAN[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (SNO).
                 If Good_Value.ContainsKey("SNO[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("SNO[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("SNO[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (ALBS).
                 If Good_Value.ContainsKey("ALBS[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("ALBS[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("ALBS[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (RHOS).
                 If Good_Value.ContainsKey("RHOS[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("RHOS[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("RHOS[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Find Value in MESH Parameters (GRO).
                 If Good_Value.ContainsKey("GRO[" & (lx + 1).ToString & "]") = True Then
-                    Vtmp = Good_Value("GRO[" & (lx + 1).ToString & "]").PadLeft(10)
+                    Value_Text = Good_Value("GRO[" & (lx + 1).ToString & "]").PadLeft(10)
                 Else
-                    Vtmp = "0.0".PadLeft(10)
+                    Value_Text = "0.0".PadLeft(10)
                 End If
-                Atmp = Atmp & Vtmp
+                Line_Text = Line_Text & Value_Text
 
                 ' Create Record.
-                Atmp = Atmp.PadRight(72) & "  19" & "RCAN/SCAN/SNO/ALBS/RHOS/GRO"
+                Line_Text = Line_Text.PadRight(72) & "  19" & "RCAN/SCAN/SNO/ALBS/RHOS/GRO"
 
                 ' Create Record.
-                Kvrst.Add(Atmp)
+                Output_Lines.Add(Line_Text)
 
             Next
 
@@ -959,57 +959,57 @@ Partial Public Class IO
                 ' The date fields default to "0" with no decimal point, unlike the "0.0" defaults
                 ' of the parameters. Six 10-column fields fill 60 columns, and record 21 has the
                 ' same layout.
-                Vtmp = Good_Value("HourlyStartDay").PadLeft(10)
+                Value_Text = Good_Value("HourlyStartDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Vtmp
+            Line_Text = Value_Text
 
             ' Find Value in MESH Parameters (HourlyStopDay).
             If Good_Value.ContainsKey("HourlyStopDay") = True Then
-                Vtmp = Good_Value("HourlyStopDay").PadLeft(10)
+                Value_Text = Good_Value("HourlyStopDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (DailyStartDay).
             If Good_Value.ContainsKey("DailyStartDay") = True Then
-                Vtmp = Good_Value("DailyStartDay").PadLeft(10)
+                Value_Text = Good_Value("DailyStartDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (DailyStopDay).
             If Good_Value.ContainsKey("DailyStopDay") = True Then
-                Vtmp = Good_Value("DailyStopDay").PadLeft(10)
+                Value_Text = Good_Value("DailyStopDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (SimStartDay).
             If Good_Value.ContainsKey("SimStartDay") = True Then
-                Vtmp = Good_Value("SimStartDay").PadLeft(10)
+                Value_Text = Good_Value("SimStartDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (SimStopDay).
             If Good_Value.ContainsKey("SimStopDay") = True Then
-                Vtmp = Good_Value("SimStopDay").PadLeft(10)
+                Value_Text = Good_Value("SimStopDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Create Record.
-            Atmp = Atmp.PadRight(72) & "  20"
+            Line_Text = Line_Text.PadRight(72) & "  20"
 
             ' Create Record.
-            Kvrst.Add(Atmp)
+            Output_Lines.Add(Line_Text)
 
             ' Record 21
             '=========================================================
@@ -1019,57 +1019,57 @@ Partial Public Class IO
 
             ' Find Value in MESH Parameters (HourlyStartYear).
             If Good_Value.ContainsKey("HourlyStartYear") = True Then
-                Vtmp = Good_Value("HourlyStartYear").PadLeft(10)
+                Value_Text = Good_Value("HourlyStartYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Vtmp
+            Line_Text = Value_Text
 
             ' Find Value in MESH Parameters (HourlyStopYear).
             If Good_Value.ContainsKey("HourlyStopYear") = True Then
-                Vtmp = Good_Value("HourlyStopYear").PadLeft(10)
+                Value_Text = Good_Value("HourlyStopYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (DailyStartYear).
             If Good_Value.ContainsKey("DailyStartYear") = True Then
-                Vtmp = Good_Value("DailyStartYear").PadLeft(10)
+                Value_Text = Good_Value("DailyStartYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (DailyStopYear).
             If Good_Value.ContainsKey("DailyStopYear") = True Then
-                Vtmp = Good_Value("DailyStopYear").PadLeft(10)
+                Value_Text = Good_Value("DailyStopYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (SimStartYear).
             If Good_Value.ContainsKey("SimStartYear") = True Then
-                Vtmp = Good_Value("SimStartYear").PadLeft(10)
+                Value_Text = Good_Value("SimStartYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (SimStopYear).
             If Good_Value.ContainsKey("SimStopYear") = True Then
-                Vtmp = Good_Value("SimStopYear").PadLeft(10)
+                Value_Text = Good_Value("SimStopYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Create Record.
-            Atmp = Atmp.PadRight(72) & "  21"
+            Line_Text = Line_Text.PadRight(72) & "  21"
 
             ' Create Record.
-            Kvrst.Add(Atmp)
+            Output_Lines.Add(Line_Text)
 
             ' Record 22
             '=========================================================
@@ -1080,41 +1080,41 @@ Partial Public Class IO
             ' Find Value in MESH Parameters (MetStartHour).
             If Good_Value.ContainsKey("MetStartHour") = True Then
                 ' Four 10-column fields fill 40 columns.
-                Vtmp = Good_Value("MetStartHour").PadLeft(10)
+                Value_Text = Good_Value("MetStartHour").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Vtmp
+            Line_Text = Value_Text
 
             ' Find Value in MESH Parameters (MetStartMin).
             If Good_Value.ContainsKey("MetStartMin") = True Then
-                Vtmp = Good_Value("MetStartMin").PadLeft(10)
+                Value_Text = Good_Value("MetStartMin").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (MetStartDay).
             If Good_Value.ContainsKey("MetStartDay") = True Then
-                Vtmp = Good_Value("MetStartDay").PadLeft(10)
+                Value_Text = Good_Value("MetStartDay").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Find Value in MESH Parameters (MetStartYear).
             If Good_Value.ContainsKey("MetStartYear") = True Then
-                Vtmp = Good_Value("MetStartYear").PadLeft(10)
+                Value_Text = Good_Value("MetStartYear").PadLeft(10)
             Else
-                Vtmp = "0".PadLeft(10)
+                Value_Text = "0".PadLeft(10)
             End If
-            Atmp = Atmp & Vtmp
+            Line_Text = Line_Text & Value_Text
 
             ' Create Record.
-            Atmp = Atmp.PadRight(72) & "  22"
+            Line_Text = Line_Text.PadRight(72) & "  22"
 
             ' Create Record.
-            Kvrst.Add(Atmp)
+            Output_Lines.Add(Line_Text)
 
             ' Record 23
             '=========================================================
@@ -1122,26 +1122,26 @@ Partial Public Class IO
             ' Version: ParaMESH_1.2
 
             ' Create Record.
-            Kvrst.Add("123456789012345678901234567890123456789012345678901234567890123456789012  ParaMESH_1.2")
+            Output_Lines.Add("123456789012345678901234567890123456789012345678901234567890123456789012  ParaMESH_1.2")
 
             '*********************************************************
             '***   WRITE OUTPUT FILE                               ***
             '*********************************************************
 
             ' Write ParaMESH File.
-            If Not IsNothing(Kvrst) Then
+            If Not IsNothing(Output_Lines) Then
                 ' Only the file write is guarded, and a failure here comes back as message 00A18.
                 ' Errors while parsing DRN or adding duplicate keys still throw out of Write.
                 Try
                     ' A StreamWriter opened on a path creates the file or overwrites an existing
                     ' one. It writes UTF-8 without a byte order mark.
-                    Swt = New StreamWriter(Path)
-                    With Swt
-                        ' Lines are written in the order they were added to Kvrst, which is the
+                    Writer = New StreamWriter(Path)
+                    With Writer
+                        ' Lines are written in the order they were added to Output_Lines, which is the
                         ' record order the layout depends on.
-                        For Each Element In Kvrst
-                            Atmp = CStr(Element)
-                            .WriteLine(Atmp)
+                        For Each Element In Output_Lines
+                            Line_Text = CStr(Element)
+                            .WriteLine(Line_Text)
                         Next
                         ' Close flushes the buffered lines to disk. Without it the file can be
                         ' left empty or cut short.
@@ -1149,9 +1149,9 @@ Partial Public Class IO
                     End With
                 Catch ex As Exception
                     SaveMessage("00A18", "Path: " & Path, Messages)
-                    If Not IsNothing(Swt) Then
+                    If Not IsNothing(Writer) Then
                         Try
-                            Swt.Close()
+                            Writer.Close()
                         Catch
                         End Try
                     End If

@@ -92,7 +92,7 @@ Class Developer
         Dim CountY As Integer                                   'VARIABLE: NUMBER OF GRU-DEPENDENT PARAMETERS
         '
         Dim Val As New Dictionary(Of String, String)            'DICTIONARY: VALUES KEYED FOR THIS FILE
-        Dim nme As New Dictionary(Of String, String)            'DICTIONARY: NAMES KEYED FOR THIS FILE
+        Dim Names As New Dictionary(Of String, String)            'DICTIONARY: NAMES KEYED FOR THIS FILE
         '
         'INITIALIZE VALUES
         Dim RowHeight As Integer = 13                           'INITIALIZE VALUE: DEFINES THE ROW HEIGHT OF THE GRID
@@ -113,7 +113,7 @@ Class Developer
         For Each KeyName As String In Name.Keys                 'HASH: FOR EACH KEY IN NAME DICTIONARY
             ' Same filtering for names, which supply the text after "#n" in each row label.
             If KeyName.Contains(File_ID.Substring(0, File_ID.Length - 1)) Then
-                nme.Add(ReturnKey(File_ID, KeyName), Name.Item(KeyName))
+                Names.Add(ReturnKey(File_ID, KeyName), Name.Item(KeyName))
             End If
         Next
         '
@@ -199,8 +199,8 @@ Class Developer
                 Fixed(TextBox_Option_Flag_Title)
                 With TextBox_Option_Flag_Title
                     .Text = " #" & (i + 1).ToString & " "  'Use coefficient
-                    If nme.ContainsKey("OPTION_" & (i + 1).ToString) Then
-                        .Text &= nme.Item("OPTION_" & (i + 1).ToString)
+                    If Names.ContainsKey("OPTION_" & (i + 1).ToString) Then
+                        .Text &= Names.Item("OPTION_" & (i + 1).ToString)
                     End If
                     .SetBounds(5 * ColWidth, (4 * RowHeight) + (i * RowHeight), .Text.Length * ColWidth, RowHeight)
                 End With
@@ -311,8 +311,8 @@ Class Developer
                 Fixed(TextBox_Indep_Flag_Title)
                 With TextBox_Indep_Flag_Title
                     .Text = " #" & (i + 1).ToString & " "  'Use coefficient
-                    If nme.ContainsKey("INDEP_" & (i + 1).ToString) Then
-                        .Text &= nme.Item("INDEP_" & (i + 1).ToString)
+                    If Names.ContainsKey("INDEP_" & (i + 1).ToString) Then
+                        .Text &= Names.Item("INDEP_" & (i + 1).ToString)
                     End If
                     .SetBounds(8 * ColWidth, (Row + 3) * RowHeight + (i * RowHeight), .Text.Length * ColWidth, RowHeight)
                 End With
@@ -448,8 +448,8 @@ Class Developer
                 Fixed(TextBox_Dep_Row_Title)
                 With TextBox_Dep_Row_Title
                     .Text = " #" & (RowIndex + 1).ToString & " "  'Use coefficient
-                    If nme.ContainsKey("DEPEN_" & (RowIndex + 1).ToString) Then
-                        .Text &= nme.Item("DEPEN_" & (RowIndex + 1).ToString)
+                    If Names.ContainsKey("DEPEN_" & (RowIndex + 1).ToString) Then
+                        .Text &= Names.Item("DEPEN_" & (RowIndex + 1).ToString)
                     End If
                     ' The row label starts just right of the last GRU column, which is 280 pixels
                     ' with 4 GRUs.

@@ -18,7 +18,7 @@ Public Class ParaMESH_Developer
     End Sub
 
     Private Sub Cmd_Continue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Continue.Click
-        Dim Dis As String
+        Dim File_ID As String
         Dim Directory As String
         Dim NewForm As ParaMESH_Control
 
@@ -29,24 +29,24 @@ Public Class ParaMESH_Developer
 
                 ' The checked item is a display name and is mapped back to its key here. Names
                 ' that resolve to no key are skipped.
-                Dis = File.IndexOfKey(Setting.EnvironmentID, Directory.ToString)
+                File_ID = File.IndexOfKey(Setting.EnvironmentID, Directory.ToString)
 
-                If File.ContainsKey(Dis) Then
+                If File.ContainsKey(File_ID) Then
 
                     NewForm = New ParaMESH_Control()
 
                     With NewForm
-                        .Name = Dis
-                        .Text = "ParaMESH - " & File.Name(Dis)
+                        .Name = File_ID
+                        .Text = "ParaMESH - " & File.Name(File_ID)
 
                         'Loads the control panel into the new window.
-                        Call ParaMESH_Instructions.LoadDeveloper(Dis)
+                        Call ParaMESH_Instructions.LoadDeveloper(File_ID)
 
                         Try
 
                             ' If the panel cannot be attached, a warning is shown, but the window
                             ' still opens and is still tracked.
-                            .Panel.Controls.Add(ParaMESH_IO.Developer.Panels(Dis))
+                            .Panel.Controls.Add(ParaMESH_IO.Developer.Panels(File_ID))
 
                         Catch err As Exception
 
