@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 2, the Classic view: the GRU grid's Add and Delete through SetBound and the plug-ins'
+''' The Classic view: the GRU grid's Add and Delete through SetBound and the plug-ins'
 ''' MoveBound and RemoveBound, the boxes and their tooltips, the list buttons' fields and the
 ''' list's own Add.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 3, the Developer view: each plug-in's panel from File.Developer.View and its right-click
+''' The Developer view: each plug-in's panel from File.Developer.View and its right-click
 ''' menu, a bound added through SetBound as the menu's Add bound does, and the menu's file items.
 ''' </summary>
 Public Class DeveloperTests

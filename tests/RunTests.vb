@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 6 to 8: an ASCII-format file read, checked and written from its FILE definition, the model
+''' An ASCII-format file read, checked and written from its FILE definition, the model
 ''' run by the program's Run MESH, and the Optimize plug-in called by the example.
 ''' </summary>
 Public Class RunTests

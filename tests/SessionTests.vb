@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 5, sessions and settings: session.txt written and read back, the saved answers cleared in
+''' Sessions and settings: session.txt written and read back, the saved answers cleared in
 ''' the Preferences dialog, ParaMESH_IO.txt written on exit, and the checks of the start.
 ''' </summary>
 Public Class SessionTests

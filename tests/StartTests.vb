@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1, the start: the configuration read, the definitions from the plug-ins and the sample read
+''' The start: the configuration read, the definitions from the plug-ins and the sample read
 ''' into the stores, as MyApplication_Startup and CopySample run them; and Load Files, which reads
 ''' a folder again.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 4, verification of changed values: ParaMESH_Verify's rules, the Verify plug-in's QuickFix
+''' Verification of changed values: ParaMESH_Verify's rules, the Verify plug-in's QuickFix
 ''' and Special, the dialogs Verify_Value and Verify_Range, "ignore" and "new value".
 ''' </summary>
 Public Class VerifyTests
