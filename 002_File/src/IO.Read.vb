@@ -128,9 +128,9 @@ Partial Public Class IO
                             ' column 76 gives a negative length, which throws and stores GRU
                             ' empty.
                             If Temp.Item(4 + (15 * RU)).ToString.Contains("/") = True Then
-                                SaveValue(File_ID, "GRU", CStr(Temp.Item(4 + (15 * RU)).ToString.Substring(76, Temp.Item(4 + (15 * RU)).ToString.IndexOf("/") - 76)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                                SaveValue(File_ID, "GRU", Temp.Item(4 + (15 * RU)).ToString.Substring(76, Temp.Item(4 + (15 * RU)).ToString.IndexOf("/") - 76).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                             ElseIf Temp.Item(4 + (15 * RU)).ToString.Contains("\") = True Then
-                                SaveValue(File_ID, "GRU", CStr(Temp.Item(4 + (15 * RU)).ToString.Substring(76, Temp.Item(4 + (15 * RU)).ToString.IndexOf("\") - 76)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                                SaveValue(File_ID, "GRU", Temp.Item(4 + (15 * RU)).ToString.Substring(76, Temp.Item(4 + (15 * RU)).ToString.IndexOf("\") - 76).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                             Else
                                 ' With no separator, the rest of the line from column 76 is
                                 ' used.
@@ -148,231 +148,231 @@ Partial Public Class IO
                     ' fields at 40-71.
                     For L As Integer = 0 To 4
                         Try
-                            SaveValue(File_ID, "FCAN", CStr(Temp.Item(4 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "FCAN", Temp.Item(4 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "FCAN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 4
                         Try
-                            SaveValue(File_ID, "LNZ0", CStr(Temp.Item(5 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "LNZ0", Temp.Item(5 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "LNZ0", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 4
                         Try
-                            SaveValue(File_ID, "ALVC", CStr(Temp.Item(6 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "ALVC", Temp.Item(6 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "ALVC", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 4
                         Try
-                            SaveValue(File_ID, "ALIC", CStr(Temp.Item(7 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "ALIC", Temp.Item(7 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "ALIC", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "LAMX", CStr(Temp.Item(4 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "LAMX", Temp.Item(4 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "LAMX", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "LAMN", CStr(Temp.Item(5 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "LAMN", Temp.Item(5 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "LAMN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "CMAS", CStr(Temp.Item(6 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "CMAS", Temp.Item(6 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "CMAS", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "ROOT", CStr(Temp.Item(7 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "ROOT", Temp.Item(7 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "ROOT", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "QA50", CStr(Temp.Item(8 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "QA50", Temp.Item(8 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "QA50", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "RSMN", CStr(Temp.Item(8 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "RSMN", Temp.Item(8 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "RSMN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "VPDA", CStr(Temp.Item(9 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "VPDA", Temp.Item(9 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "VPDA", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "VPDB", CStr(Temp.Item(9 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "VPDB", Temp.Item(9 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "VPDB", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "PSGA", CStr(Temp.Item(10 + (15 * RU)).ToString.Substring(0 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "PSGA", Temp.Item(10 + (15 * RU)).ToString.Substring(0 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "PSGA", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 3
                         Try
-                            SaveValue(File_ID, "PSGB", CStr(Temp.Item(10 + (15 * RU)).ToString.Substring(40 + (8 * L), 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "PSGB", Temp.Item(10 + (15 * RU)).ToString.Substring(40 + (8 * L), 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "PSGB", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     Try
-                        SaveValue(File_ID, "DRN", CStr(Temp.Item(11 + (15 * RU)).ToString.Substring(0, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "DRN", Temp.Item(11 + (15 * RU)).ToString.Substring(0, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "DRN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "SDEP", CStr(Temp.Item(11 + (15 * RU)).ToString.Substring(8, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "SDEP", Temp.Item(11 + (15 * RU)).ToString.Substring(8, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "SDEP", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "FARE", CStr(Temp.Item(11 + (15 * RU)).ToString.Substring(16, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "FARE", Temp.Item(11 + (15 * RU)).ToString.Substring(16, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "FARE", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "DDEN", CStr(Temp.Item(11 + (15 * RU)).ToString.Substring(24, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "DDEN", Temp.Item(11 + (15 * RU)).ToString.Substring(24, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "DDEN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "XSLP", CStr(Temp.Item(12 + (15 * RU)).ToString.Substring(0, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "XSLP", Temp.Item(12 + (15 * RU)).ToString.Substring(0, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "XSLP", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "GRKF", CStr(Temp.Item(12 + (15 * RU)).ToString.Substring(8, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "GRKF", Temp.Item(12 + (15 * RU)).ToString.Substring(8, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "GRKF", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "WFSF", CStr(Temp.Item(12 + (15 * RU)).ToString.Substring(16, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "WFSF", Temp.Item(12 + (15 * RU)).ToString.Substring(16, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "WFSF", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "WFCI", CStr(Temp.Item(12 + (15 * RU)).ToString.Substring(24, 8)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "WFCI", Temp.Item(12 + (15 * RU)).ToString.Substring(24, 8).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "WFCI", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "SAND", CStr(Temp.Item(13 + (15 * RU)).ToString.Substring(0 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "SAND", Temp.Item(13 + (15 * RU)).ToString.Substring(0 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "SAND", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "CLAY", CStr(Temp.Item(14 + (15 * RU)).ToString.Substring(0 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "CLAY", Temp.Item(14 + (15 * RU)).ToString.Substring(0 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "CLAY", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "ORGM", CStr(Temp.Item(15 + (15 * RU)).ToString.Substring(0 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "ORGM", Temp.Item(15 + (15 * RU)).ToString.Substring(0 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "ORGM", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "TBAR", CStr(Temp.Item(16 + (15 * RU)).ToString.Substring(0 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "TBAR", Temp.Item(16 + (15 * RU)).ToString.Substring(0 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "TBAR", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     Try
-                        SaveValue(File_ID, "TCAN", CStr(Temp.Item(16 + (15 * RU)).ToString.Substring(30, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "TCAN", Temp.Item(16 + (15 * RU)).ToString.Substring(30, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "TCAN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "TSNO", CStr(Temp.Item(16 + (15 * RU)).ToString.Substring(40, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "TSNO", Temp.Item(16 + (15 * RU)).ToString.Substring(40, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "TSNO", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "TPND", CStr(Temp.Item(16 + (15 * RU)).ToString.Substring(50, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "TPND", Temp.Item(16 + (15 * RU)).ToString.Substring(50, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "TPND", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "THLQ", CStr(Temp.Item(17 + (15 * RU)).ToString.Substring(0 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "THLQ", Temp.Item(17 + (15 * RU)).ToString.Substring(0 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "THLQ", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     For L As Integer = 0 To 2
                         Try
-                            SaveValue(File_ID, "THIC", CStr(Temp.Item(17 + (15 * RU)).ToString.Substring(30 + (10 * L), 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
+                            SaveValue(File_ID, "THIC", Temp.Item(17 + (15 * RU)).ToString.Substring(30 + (10 * L), 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         Catch ex As Exception
                             SaveValue(File_ID, "THIC", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, L)
                         End Try
                     Next
                     Try
-                        SaveValue(File_ID, "ZPND", CStr(Temp.Item(17 + (15 * RU)).ToString.Substring(60, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "ZPND", Temp.Item(17 + (15 * RU)).ToString.Substring(60, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "ZPND", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "RCAN", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(0, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "RCAN", Temp.Item(18 + (15 * RU)).ToString.Substring(0, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "RCAN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "SCAN", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(10, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "SCAN", Temp.Item(18 + (15 * RU)).ToString.Substring(10, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "SCAN", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "SNO", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(20, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "SNO", Temp.Item(18 + (15 * RU)).ToString.Substring(20, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "SNO", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "ALBS", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(30, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "ALBS", Temp.Item(18 + (15 * RU)).ToString.Substring(30, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "ALBS", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "RHOS", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(40, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "RHOS", Temp.Item(18 + (15 * RU)).ToString.Substring(40, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "RHOS", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
                     Try
-                        SaveValue(File_ID, "GRO", CStr(Temp.Item(18 + (15 * RU)).ToString.Substring(50, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
+                        SaveValue(File_ID, "GRO", Temp.Item(18 + (15 * RU)).ToString.Substring(50, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     Catch ex As Exception
                         SaveValue(File_ID, "GRO", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, RU, -1)
                     End Try
@@ -381,86 +381,86 @@ Partial Public Class IO
                     ' Each date line holds 10-character fields at columns 0, 10, 20, 30, 40
                     ' and 50. Values are stored as trimmed text and are not converted or
                     ' range-checked here.
-                    SaveValue(File_ID, "HourlyStartDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(0, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "HourlyStartDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(0, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "HourlyStartDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "HourlyStopDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(10, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "HourlyStopDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(10, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "HourlyStopDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "DailyStartDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(20, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "DailyStartDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(20, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "DailyStartDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "DailyStopDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(30, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "DailyStopDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(30, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "DailyStopDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "SimStartDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(40, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "SimStartDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(40, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "SimStartDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "SimStopDay", CStr(Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(50, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "SimStopDay", Temp.Item(19 + (15 * (NRU - 1))).ToString.Substring(50, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "SimStopDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 ' The second date line holds years in the same column order as the days above,
                 ' so field N here carries the key matching field N of the previous line.
                 Try
-                    SaveValue(File_ID, "HourlyStartYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(0, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "HourlyStartYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(0, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "HourlyStartYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "HourlyStopYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(10, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "HourlyStopYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(10, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "HourlyStopYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "DailyStartYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(20, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "DailyStartYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(20, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "DailyStartYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "DailyStopYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(30, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "DailyStopYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(30, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "DailyStopYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "SimStartYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(40, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "SimStartYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(40, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "SimStartYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "SimStopYear", CStr(Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(50, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "SimStopYear", Temp.Item(20 + (15 * (NRU - 1))).ToString.Substring(50, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "SimStopYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 ' The third date line has only four fields, at columns 0, 10, 20 and 30,
                 ' giving the meteorology start hour, minute, day and year.
                 Try
-                    SaveValue(File_ID, "MetStartHour", CStr(Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(0, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "MetStartHour", Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(0, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "MetStartHour", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "MetStartMin", CStr(Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(10, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "MetStartMin", Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(10, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "MetStartMin", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "MetStartDay", CStr(Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(20, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "MetStartDay", Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(20, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "MetStartDay", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try
                 Try
-                    SaveValue(File_ID, "MetStartYear", CStr(Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(30, 10)).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
+                    SaveValue(File_ID, "MetStartYear", Temp.Item(21 + (15 * (NRU - 1))).ToString.Substring(30, 10).Trim, ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 Catch ex As Exception
                     SaveValue(File_ID, "MetStartYear", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, -1, -1)
                 End Try

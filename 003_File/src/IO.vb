@@ -1142,7 +1142,7 @@ Public Class IO
                         Try
                             ' Line A + 2 holds five 6-character fields. Field 4 (Filter = 3) is
                             ' characters 18 to 23.
-                            SaveValue(File_ID, "WF_R2", CStr(Data(A + 2).ToString.Substring(0 + (6 * Filter), 6)).Trim, _
+                            SaveValue(File_ID, "WF_R2", Data(A + 2).ToString.Substring(0 + (6 * Filter), 6).Trim, _
                             ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Filter)
                         Catch ex As Exception
                             SaveValue(File_ID, "WF_R2", "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Filter)
@@ -1198,7 +1198,7 @@ Public Class IO
                                         ' GRU 3 (Filter_1 = 2) is read from characters 20 to 29.
                                         ' Rows start at A + 5, after the two count lines and the
                                         ' dashed line.
-                                        SaveValue(File_ID, "DEPEN_" & (Filter_2 + 1).ToString, CStr(Data(A + 5 + Filter_2).ToString.Substring(0 + (10 * Filter_1), 10)).Trim, _
+                                        SaveValue(File_ID, "DEPEN_" & (Filter_2 + 1).ToString, Data(A + 5 + Filter_2).ToString.Substring(0 + (10 * Filter_1), 10).Trim, _
                                         ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Filter_1)
                                     Catch ex As Exception
                                         SaveValue(File_ID, "DEPEN_" & (Filter_2 + 1).ToString, "", ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Filter_1)

@@ -827,7 +827,7 @@ Public Class IO
             'Add control flags
             Lines.Add("##### Control Flags #####")
             ' Produces "----#", a dash line with a single "#" that Read never takes for a header.
-            Lines.Add("#".PadLeft(5, Convert.ToChar("-")))
+            Lines.Add("#".PadLeft(5, "-"c))
             k = 0
             For Each Obj_Key As String In Temp_Value.Keys
                 If Obj_Key.Contains("CONTROL_") Then k = k + 1
@@ -851,7 +851,7 @@ Public Class IO
 
             'Add grid points
             Lines.Add("##### Output Grid Points #####")
-            Lines.Add("#".PadLeft(5, Convert.ToChar("-")))
+            Lines.Add("#".PadLeft(5, "-"c))
             'Find the number of grid points stored in the array
             k = 0
             For Each Obj_Key As String In Temp_Value.Keys
@@ -869,7 +869,7 @@ Public Class IO
             For i = 0 To k - 1
                 ' One ten-character "---------#" block per point, so two points give
                 ' "---------#---------#".
-                Line_Out = Line_Out & "#".PadLeft(10, Convert.ToChar("-"))
+                Line_Out = Line_Out & "#".PadLeft(10, "-"c)
             Next
             Lines.Add(Line_Out)
 
@@ -901,7 +901,7 @@ Public Class IO
 
             'Add output directories
             Lines.Add("##### Output Directory #####")
-            Lines.Add("#".PadLeft(10, Convert.ToChar("-")))
+            Lines.Add("#".PadLeft(10, "-"c))
             If Temp_Value.ContainsKey("DIRECTORY") Then
                 ' Padded to ten, the width Read takes. The short fallback "OUT" is absorbed by
                 ' Read's own padding.
@@ -915,7 +915,7 @@ Public Class IO
             Lines.Add("##### Simulation Run Times #####")
             Line_Out = ""
             For i = 0 To 3
-                Line_Out = Line_Out & "#".PadLeft(4, Convert.ToChar("-"))
+                Line_Out = Line_Out & "#".PadLeft(4, "-"c)
             Next
             Lines.Add(Line_Out)
 

@@ -89,9 +89,9 @@ Module ParaMESH_Utilities
                                     ' The mantissa gets '#' up to the width left after the sign,
                                     ' point, "E+" and one exponent digit. MaxLength 8 and
                                     ' 123456789 give "0.0##E+0" and "1.235E+8".
-                                    Format_String = Format_String.PadRight(MaxLength - (Value.IndexOf("."c) - 1) \ 10 - SignLength - 2, Convert.ToChar("#"))
+                                    Format_String = Format_String.PadRight(MaxLength - (Value.IndexOf("."c) - 1) \ 10 - SignLength - 2, "#"c)
                                     Format_String &= "E+"
-                                    Format_String = Format_String.PadRight(MaxLength, Convert.ToChar("0"))
+                                    Format_String = Format_String.PadRight(MaxLength, "0"c)
                                 End If
 
                                 Value = Convert.ToDouble(Value).ToString(Format_String)

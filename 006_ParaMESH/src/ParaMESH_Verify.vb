@@ -240,7 +240,7 @@ Friend Module ParaMESH_Verify
 
                     'Dispose of memory
                     If Box IsNot Nothing Then
-                        DirectCast(Box, IDisposable).Dispose()
+                        Box.Dispose()
                     End If
                 End Try
 
@@ -326,7 +326,7 @@ Friend Module ParaMESH_Verify
 
             Finally
                 If Box IsNot Nothing Then
-                    DirectCast(Box, IDisposable).Dispose()
+                    Box.Dispose()
                 End If
             End Try
 
