@@ -6,7 +6,7 @@ Public Class OP_Configure
     Public OP_Value As Double
     Public OP_Lower As Double
     Public OP_Upper As Double
-    Public OP_Range As Boolean
+    Public OP_Verify As Boolean
     Public OP_Sensitivity As Boolean
     Public OP_Error As Double
     Public OP_Method As String
@@ -48,8 +48,8 @@ Public Class OP_Configure
         End If
     End Sub
 
-    Private Sub Opt_Range_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_Verify.CheckedChanged
-        OP_Range = Opt_Verify.Checked
+    Private Sub Opt_Verify_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_Verify.CheckedChanged
+        OP_Verify = Opt_Verify.Checked
     End Sub
 
     Private Sub Opt_Sensitivity_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opt_Sensitivity.CheckedChanged

@@ -154,7 +154,7 @@ Public Class Optimize
                 .SetAttribute("OP_Upper", OP_Configure.OP_Upper.ToString)
                 ' Boolean.ToString writes "True" or "False", the form Convert.ToBoolean reads back
                 ' above.
-                .SetAttribute("OP_Verify", OP_Configure.OP_Range.ToString)
+                .SetAttribute("OP_Verify", OP_Configure.OP_Verify.ToString)
                 .SetAttribute("OP_Sensitivity", OP_Configure.OP_Sensitivity.ToString)
                 .SetAttribute("OP_Error", OP_Configure.OP_Error.ToString)
                 .SetAttribute("OP_Method", OP_Configure.OP_Method)

@@ -56,7 +56,7 @@ Partial Public Class ParaMESH_Classic
     ''' Perform Actions once the form is loaded
     ''' </summary>
     ''' <remarks>Handles Me.Shown</remarks>
-    Private Sub ProcessForm_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub ParaMESH_Classic_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
         ' Controls are filled on Shown rather than Load, so the form is already visible when
         ' Populate runs.
         Populate()
@@ -152,7 +152,7 @@ Partial Public Class ParaMESH_Classic
     End Sub
 
     ''' <summary>Handles Cmd_INDEP.Click</summary>
-    Private Sub Cmd_GRUIndendent_Click(sender As System.Object, e As System.EventArgs) Handles Cmd_INDEP.Click
+    Private Sub Cmd_GRUIndependent_Click(sender As System.Object, e As System.EventArgs) Handles Cmd_INDEP.Click
         Dim tempList As New List(Of String)
 
         For Each Field As String In File.Field.Keys

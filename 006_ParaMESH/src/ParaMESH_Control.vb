@@ -28,7 +28,7 @@ Partial Public Class ParaMESH_Control
         End With
     End Sub
 
-    Private Sub ParaMESH_Classic_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ParaMESH_Control_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The close check runs only when this is the last open form.
         If Application.OpenForms.Count = 1 Then
             e.Cancel = ParaMESH_Instructions.StopClosing(e.CloseReason)
