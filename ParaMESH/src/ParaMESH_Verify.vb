@@ -161,16 +161,19 @@ Friend Module ParaMESH_Verify
             Verify_Store(FieldID) = Save_Obj(FieldID)
         Next FieldID
 
+        'Initialize local variable
+        For Each FieldID As String In Verify_Store.Keys
+            ' Fields without errors are committed now, before a dialog's recursive call clears the
+            ' store; with no errors, that is every stored value, including fields that were not
+            ' checked. Fields with errors wait for the dialog's result.
+            If Error_Obj.ContainsKey(FieldID) = False Then
+                Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
+                Field.Modified(FieldID) = False
+            End If
+        Next
+
         'Loop
         If Error_Obj.Count = 1 Then
-            For Each FieldID As String In Verify_Store.Keys
-                ' Fields without errors are committed now, before the store is cleared.
-                If Error_Obj.ContainsKey(FieldID) = False Then
-                    Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
-                    Field.Modified(FieldID) = False
-                End If
-            Next
-
             ' Only one key is iterated, so the recursive Verify below, which clears
             ' Verify_Store, runs once here.
             For Each FieldID In Error_Obj.Keys
@@ -252,16 +255,6 @@ Friend Module ParaMESH_Verify
             Next
 
         ElseIf Error_Obj.Count > 1 Then
-            'Initialize local variable
-            For Each FieldID As String In Verify_Store.Keys
-                ' Fields without errors are committed now. Fields with errors wait for the
-                ' grid result.
-                If Error_Obj.ContainsKey(FieldID) = False Then
-                    Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
-                    Field.Modified(FieldID) = False
-                End If
-            Next
-
             Dim Box As New Verify_Range
 
             Try
@@ -341,16 +334,6 @@ Friend Module ParaMESH_Verify
             'Set field as unmodified
             For Each FieldID As String In Local_Obj.Keys
                 ' Only fields whose replacements were re-verified are marked unmodified here.
-                Field.Modified(FieldID) = False
-            Next
-
-        ElseIf Error_Obj.Count = 0 Then
-            'Initialize local variable
-            For Each FieldID As String In Verify_Store.Keys
-                'Load the value into the field
-                Field.Value(FieldID) = ParaMESH_Utilities.FormatValue(Verify_Store(FieldID), FieldID)
-                ' With no errors, every stored value is committed, including fields that were
-                ' not checked.
                 Field.Modified(FieldID) = False
             Next
         End If
