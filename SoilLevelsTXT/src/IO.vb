@@ -731,6 +731,7 @@ Public Class IO
 			SoilDepth4 = 0.0
 			SoilDepth5 = 0.0
 			SoilDepth6 = 0.0
+			' A layer with no value is written blank and adds nothing to the totals.
 			For Each TMP_Key As String In New String() {"SOIL_DEPTH1", "SOIL_DEPTH2", "SOIL_DEPTH3", "SOIL_DEPTH4", "SOIL_DEPTH5", "SOIL_DEPTH6"}
 				If Not TXTValue.ContainsKey(TMP_Key) Then TXTValue.Add(TMP_Key, "")
 			Next
@@ -754,14 +755,10 @@ Public Class IO
 			End If
 
 			' Parameter: Soil Depth 1
-			If TXTValue.ContainsKey("SOIL_DEPTH1") = True Then
-				' The thickness is right-aligned in 10 columns to match the 10 columns Read takes
-				' back. A longer value is not cut. It pushes the total and comment to the right,
-				' and Read would keep only its first 10 characters.
-				TMP_A = TXTValue("SOIL_DEPTH1").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			' The thickness is right-aligned in 10 columns to match the 10 columns Read takes
+			' back. A longer value is not cut. It pushes the total and comment to the right,
+			' and Read would keep only its first 10 characters.
+			TMP_A = TXTValue("SOIL_DEPTH1").PadLeft(10)
 			' The running total is right-aligned in 8 columns after the thickness, followed by the
 			' level comment.
 			strLine = TMP_A + SoilDepth1.ToString.PadLeft(8)
@@ -769,51 +766,31 @@ Public Class IO
 			arrText.Add(strLine)
 
 			' Parameter: Soil Depth 2
-			If TXTValue.ContainsKey("SOIL_DEPTH2") = True Then
-				TMP_A = TXTValue("SOIL_DEPTH2").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			TMP_A = TXTValue("SOIL_DEPTH2").PadLeft(10)
 			strLine = TMP_A + SoilDepth2.ToString.PadLeft(8)
 			strLine += " # Soil Level 2"
 			arrText.Add(strLine)
 
 			' Parameter: Soil Depth 3
-			If TXTValue.ContainsKey("SOIL_DEPTH3") = True Then
-				TMP_A = TXTValue("SOIL_DEPTH3").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			TMP_A = TXTValue("SOIL_DEPTH3").PadLeft(10)
 			strLine = TMP_A + SoilDepth3.ToString.PadLeft(8)
 			strLine += " # Soil Level 3"
 			arrText.Add(strLine)
 
 			' Parameter: Soil Depth 4
-			If TXTValue.ContainsKey("SOIL_DEPTH4") = True Then
-				TMP_A = TXTValue("SOIL_DEPTH4").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			TMP_A = TXTValue("SOIL_DEPTH4").PadLeft(10)
 			strLine = TMP_A + SoilDepth4.ToString.PadLeft(8)
 			strLine += " # Soil Level 4"
 			arrText.Add(strLine)
 
 			' Parameter: Soil Depth 5
-			If TXTValue.ContainsKey("SOIL_DEPTH5") = True Then
-				TMP_A = TXTValue("SOIL_DEPTH5").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			TMP_A = TXTValue("SOIL_DEPTH5").PadLeft(10)
 			strLine = TMP_A + SoilDepth5.ToString.PadLeft(8)
 			strLine += " # Soil Level 5"
 			arrText.Add(strLine)
 
 			' Parameter: Soil Depth 6
-			If TXTValue.ContainsKey("SOIL_DEPTH6") = True Then
-				TMP_A = TXTValue("SOIL_DEPTH6").PadLeft(10)
-			Else
-				TMP_A = "".PadLeft(10)
-			End If
+			TMP_A = TXTValue("SOIL_DEPTH6").PadLeft(10)
 			strLine = TMP_A + SoilDepth6.ToString.PadLeft(8)
 			strLine += " # Soil Level 6"
 			arrText.Add(strLine)
