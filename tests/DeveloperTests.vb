@@ -51,17 +51,7 @@ Public Class DeveloperTests
         Using Window As New ParaMESH_Control With {.Name = "mesh_2[5]"}
             Window.Show()
             Window.Populate()
-            OnDialog(Of Verify_Range)(
-                Sub(List)
-                    With List.Arr_CheckList
-                        For Row As Integer = 0 To .Rows.Count - 1
-                            Dim Accepted As Boolean = .Item("Grd_FieldID", Row).Value.ToString = "mesh_2[5;SOIL_DEPTH2]"
-                            .Item("Grd_Ignore", Row).Value = Not Accepted
-                            If Accepted Then .Item("Grd_NewValue", Row).Value = "0.15"
-                        Next
-                    End With
-                    List.Cmd_Continue.PerformClick()
-                End Sub)
+            OnDialog(Of Verify_Range)(Sub(List) AcceptOnly(List, "mesh_2[5;SOIL_DEPTH2]", "0.15"))
             Dim Boxes As Control = Window.Panel.Controls("Pnl_File")
             Boxes.Controls("mesh_2[5;SOIL_DEPTH1]").Text = "0.2"
             ParaMESH_Forms.On_KeyDown(Boxes.Controls("mesh_2[5;SOIL_DEPTH1]"), New KeyEventArgs(Keys.Enter))

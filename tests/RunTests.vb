@@ -61,27 +61,25 @@ Public Class RunTests
     Public Sub OptimizeExampleWritesTheEnvironmentAndFieldIntoOptimizeXml()
         Runnable.Start()
         ' The example asks for the terms of use first, then the plug-in shows its dialog.
-        OnDialog(Of ParaMESH_YesNo)(
-            Sub(Terms)
-                OnDialog(Of Form)(Sub(Configure) Configure.Close())
-                Answer(Terms, True)
-            End Sub)
-        File.Clear()
+        Dim Run As Func(Of String, String) =
+            Function(Field_ID)
+                OnDialog(Of ParaMESH_YesNo)(
+                    Sub(Terms)
+                        OnDialog(Of Form)(Sub(Configure) Configure.Close())
+                        Answer(Terms, True)
+                    End Sub)
+                File.Clear()
+                Return OptimizeExample.Run(Runnable.NewDirectory(), Field_ID)
+            End Function
         Dim Xml As New Xml.XmlDocument
-        Xml.Load(OptimizeExample.Run(Runnable.NewDirectory(), "mesh_2[4;DRN[1]]"))
+        Xml.Load(Run("mesh_2[4;DRN[1]]"))
         Assert.Equal("MESH.exe", Xml.SelectSingleNode("/paramesh/system/environment/@executable").Value)
         Assert.Equal(4, Xml.SelectNodes("/paramesh/system/environment/file").Count)
         Assert.Equal("MESH_parameters_CLASS.ini", Xml.SelectSingleNode("//file[@id='mesh_2[4]']/@name").Value)
         Assert.NotNull(Xml.SelectSingleNode("/paramesh/optimize/var[@OP_FieldID='mesh_2[4;DRN[1]]']"))
         ' A field whose value lies above the bounds' 100, as the sample's longitude 255.2 does,
         ' opens the dialog with its bounds at 100.
-        OnDialog(Of ParaMESH_YesNo)(
-            Sub(Terms)
-                OnDialog(Of Form)(Sub(Configure) Configure.Close())
-                Answer(Terms, True)
-            End Sub)
-        File.Clear()
-        Xml.Load(OptimizeExample.Run(Runnable.NewDirectory(), "mesh_2[4;DEGLON]"))
+        Xml.Load(Run("mesh_2[4;DEGLON]"))
         Assert.Equal("100", Xml.SelectSingleNode("//var[@OP_FieldID='mesh_2[4;DEGLON]']/@OP_Upper").Value)
     End Sub
 End Class

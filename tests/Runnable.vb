@@ -105,6 +105,21 @@ Module Dialogs
     End Function
 
     ''' <summary>
+    ''' Answers the verify list: the one row of Field_ID takes New_Value, every other row is
+    ''' ignored, and Continue closes the list.
+    ''' </summary>
+    Public Sub AcceptOnly(ByVal List As Verify_Range, ByVal Field_ID As String, ByVal New_Value As String)
+        With List.Arr_CheckList
+            For Row As Integer = 0 To .Rows.Count - 1
+                Dim Accepted As Boolean = .Item("Grd_FieldID", Row).Value.ToString = Field_ID
+                .Item("Grd_Ignore", Row).Value = Not Accepted
+                If Accepted Then .Item("Grd_NewValue", Row).Value = New_Value
+            Next
+        End With
+        List.Cmd_Continue.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Answers a ParaMESH_YesNo question as its Yes and No buttons do.
     ''' </summary>
     Public Sub Answer(ByVal Question As ParaMESH_YesNo, ByVal Yes As Boolean)

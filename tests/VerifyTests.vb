@@ -120,17 +120,7 @@ Public Class VerifyTests
         Dim Shown As String = ""
         OnDialog(Of ParaMESH_Fields)(
             Sub(Fields)
-                OnDialog(Of Verify_Range)(
-                    Sub(List)
-                        With List.Arr_CheckList
-                            For Row As Integer = 0 To .Rows.Count - 1
-                                Dim Accepted As Boolean = .Item("Grd_FieldID", Row).Value.ToString = "mesh_2[4;FCAN[1:2]]"
-                                .Item("Grd_Ignore", Row).Value = Not Accepted
-                                If Accepted Then .Item("Grd_NewValue", Row).Value = "0.87"
-                            Next
-                        End With
-                        List.Cmd_Continue.PerformClick()
-                    End Sub)
+                OnDialog(Of Verify_Range)(Sub(List) AcceptOnly(List, "mesh_2[4;FCAN[1:2]]", "0.87"))
                 Dim First As TextBox = Fields.Panel.Controls.Find("mesh_2[4;FCAN[1:1]]", True).OfType(Of TextBox).First()
                 First.Text = "0.13"
                 ParaMESH_Forms.On_KeyDown(First, New KeyEventArgs(Keys.Enter))
