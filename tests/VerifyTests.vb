@@ -22,6 +22,9 @@ Public Class VerifyTests
         Assert.Equal("5.0", Offered)
         Assert.Contains("less than or equal to {90}", Problem)
         Assert.Equal("5.0", File.Field.Value("mesh_2[4;DEGLAT]"))
+        ' A negative longitude is offered the same meridian on the scale of 0 to 360.
+        OnDialog(Of Verify_Value)(Sub(Dialog) Dialog.Cmd_Continue.PerformClick())
+        Assert.Equal("260.0", SetValue("SAVE", Box("mesh_2[4;DEGLON]", "-100")))
     End Sub
 
     <Fact>

@@ -43,9 +43,9 @@ Public Class Verify
                 If Obj_Error.Item(Obj_Key).ToLower.Contains("less than or equal to") Then
                     If IsNumeric(Obj_ModValues.Item(Obj_Key)) Then
                         ' Triggers only for a negative longitude under an upper-bound message. The
-                        ' suggestion adds 180, so -100 becomes 80.
+                        ' suggestion adds 360, so -100 becomes 260, the same meridian.
                         If Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) < 0 Then
-                            Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + 180).ToString
+                            Obj_NewValue.Item(Obj_Key) = (Convert.ToDouble(Obj_ModValues.Item(Obj_Key)) + 360).ToString
                         End If
                     End If
                 End If
