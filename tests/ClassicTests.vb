@@ -19,16 +19,28 @@ Public Class ClassicTests
         Message.Preference("00B15") = "True"
         Using Classic As New Form
             Classic.Show()
-            OnDialog(Of Form)(
-                Sub(Choose)
-                    CType(Choose.Controls.Find("Box_Choose", True)(0), ComboBox).SelectedIndex = 2
-                    Choose.Controls.Find("Cmd_Panel", True)(0).Controls.OfType(Of Button).First().PerformClick()
-                End Sub)
-            SetBound("REMOVE", "mesh_2[4]", "GRU_COUNT")
+            RemoveGru(2)
             Assert.True(Classic.Enabled)
         End Using
         Assert.False(File.Field.ContainsKey("mesh_2[4;DRN[3]]"))
         Assert.True(File.Field.ContainsKey("mesh_2[4;DRN[2]]"))
+
+        ' With twelve GRUs, the most allowed, deleting the first moves the others down.
+        For Count As Integer = 3 To 12
+            SetBound("ADD", "mesh_2[4]", "GRU_COUNT")
+        Next
+        RemoveGru(0)
+        Assert.Equal("Forest", File.Field.Value("mesh_2[4;GRU[1]]"))
+        Assert.False(File.Field.ContainsKey("mesh_2[4;DRN[12]]"))
+    End Sub
+
+    Private Shared Sub RemoveGru(ByVal Index As Integer)
+        OnDialog(Of Form)(
+            Sub(Choose)
+                CType(Choose.Controls.Find("Box_Choose", True)(0), ComboBox).SelectedIndex = Index
+                Choose.Controls.Find("Cmd_Panel", True)(0).Controls.OfType(Of Button).First().PerformClick()
+            End Sub)
+        SetBound("REMOVE", "mesh_2[4]", "GRU_COUNT")
     End Sub
 
     <Fact>

@@ -57,9 +57,9 @@ Partial Public Class IO
                     End If
                 Next
 
-                ' Nothing is written once the highest DRN index has reached 12; only message 00A28
-                ' is returned.
-                If Max_DRN < 12 Then
+                ' No unit is added once the highest DRN index has reached 12; only message 00A28
+                ' is returned. A move to slot Target still runs, as removing a unit needs it.
+                If Target > -1 Or Max_DRN < 12 Then
                     ' The dependent settings are refreshed before any value of the new slot is
                     ' written. The add-in is handed a key that already ends in ":STOP", so its own
                     ' call does not start another refresh.
@@ -105,9 +105,11 @@ Partial Public Class IO
 
                     ' This rule repeats for every parameter below. The source entry is copied to
                     ' slot Target only when it exists and Target is not -1. Otherwise the single
-                    ' per-parameter default from BuildKey(..., -1, -1) is written at slot Max_DRN
-                    ' instead of Target. Lookups use Source + 1, so Source is zero-based while the
-                    ' bracketed keys are one-based; Source = 0 reads "GRU[1]".
+                    ' per-parameter default from BuildKey(..., -1, -1) is written at slot Max_DRN,
+                    ' which is Target for a move and the slot after the last unit for a new one.
+                    ' Lookups use Source + 1, so Source is zero-based while the bracketed keys are
+                    ' one-based; Source = 0 reads "GRU[1]".
+                    If Target > -1 Then Max_DRN = Target
                     If Values.ContainsKey("GRU[" & (Source + 1).ToString & "]") And Target > -1 Then
                         SaveValue(File_ID, "GRU", Values("GRU[" & (Source + 1).ToString & "]"), ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Target, -1)
                     Else
@@ -374,8 +376,7 @@ Partial Public Class IO
                         SaveValue(File_ID, "GRO", DefaultValue(BuildKey(File_ID, "GRO", -1, -1)), ParameterID, Value, BackupValue, Modified, Optimize, Verify, ShowWarn, Max_DRN, -1)
                     End If
                 Else
-                    ' The limit checked is the highest DRN index currently present, not Source or
-                    ' Target.
+                    ' The limit checked is the highest DRN index currently present.
                     SaveMessage("00A28", "Maximum number of Grouped Response Units (GRUs) allowed: 12", Messages)
                 End If
 
