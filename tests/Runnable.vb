@@ -61,12 +61,15 @@ Module Runnable
     End Sub
 
     ''' <summary>
-    ''' Runs a job of ParaMESH_Wait's file worker and waits for it, as ReadFiles and SaveFiles do.
+    ''' Runs a job of ParaMESH_Wait's file worker and waits for it, as ReadFiles and SaveFiles do;
+    ''' a job still running after a minute fails the test.
     ''' </summary>
     Public Sub Job(ByVal Name As String)
         Using Wait As New ParaMESH_Wait
             Wait.Ext_File.RunWorkerAsync(Name)
+            Dim Started As Date = Date.Now
             While Wait.Ext_File.IsBusy
+                Assert.True(Date.Now < Started.AddMinutes(1), Name & " did not end")
                 Application.DoEvents()
             End While
         End Using

@@ -15,6 +15,19 @@ Public Class StartTests
         Assert.Equal("Degrees Latitude", File.Parameter.Name("mesh_2[4;DEGLAT]"))
         Assert.True(Message.ContainsKey("00B18"))
         Assert.NotEqual("PLEASE WAIT...", Message.List("00D02").ToUpper)
+
+        ' Settings that lost their END_FILE line are still read to their end, and an empty file is
+        ' refused with a warning.
+        Dim Settings As String() = IO.File.ReadAllLines("ParaMESH_IO.txt")
+        Using Watch As System.Windows.Forms.Timer = OnDialog(Of ParaMESH_Warning)(Sub(Warning) Warning.Close())
+            IO.File.WriteAllLines("ParaMESH_IO.txt", Settings.Take(Settings.Length - 1))
+            File.Clear()
+            ParaMESH_IO.Configuration.Start()
+            ParaMESH_IO.Configuration.LoadEnvironments()
+            Assert.Equal("MESH", Environment.Name("mesh_2"))
+            IO.File.WriteAllText("ParaMESH_IO.txt", "")
+            ParaMESH_IO.Configuration.Start()
+        End Using
     End Sub
 
     <Fact>
@@ -26,6 +39,23 @@ Public Class StartTests
         Assert.Equal("0.1", File.Field.Value("mesh_2[2;DEPEN_1[2]]"))
         Assert.Equal("2002", File.Field.Value("mesh_2[3;SIM_STOPYEAR]"))
         Assert.Equal("0.25", File.Field.Value("mesh_2[5;SOIL_DEPTH2]"))
+    End Sub
+
+    ''' <summary>
+    ''' A plug-in that is missing is warned of, and the other files are still defined, read and
+    ''' written; its window shows the message label.
+    ''' </summary>
+    <Fact>
+    Public Sub MissingPlugInLeavesTheOtherFilesWorking()
+        Runnable.Start()
+        File.Source("mesh_2[3]") = "missing.dll"
+        ParaMESH_IO.Configuration.StartDefinitions()
+        Runnable.Read(Path.GetFullPath(Environment.Sample("mesh_2")))
+        Assert.Equal("0.25", File.Field.Value("mesh_2[5;SOIL_DEPTH2]"))
+        Runnable.Write(Runnable.NewDirectory())
+        Assert.True(IO.File.Exists(Path.Combine(Setting.Directory, "MESH_input_soil_levels.txt")))
+        ParaMESH_IO.Developer.Load("mesh_2[3]")
+        Assert.IsType(Of Label)(ParaMESH_IO.Developer.Panels("mesh_2[3]").Controls(0))
     End Sub
 
     ''' <summary>

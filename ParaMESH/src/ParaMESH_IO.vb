@@ -16,8 +16,8 @@ Module ParaMESH_IO
 
         ''' <summary>
         ''' This builds the editing panel for a file from its plug-in's File.Developer.View. The
-        ''' panel starts with a message label, which stays when the type, the method or the call is
-        ''' missing or fails.
+        ''' panel starts with a message label, which stays when the plug-in, the type, the method or
+        ''' the call is missing or fails.
         ''' </summary>
         Public Shared Sub Load(ByVal File_ID As String)
             Dim File_Panel As New Panel
@@ -41,8 +41,14 @@ Module ParaMESH_IO
                 .AutoScroll = True
             End With
             '
-            Dim Assem_IO As Assembly = Assembly.LoadFrom(File.Source(File_ID))
-            Dim Asmb_IO As Type = Assem_IO.GetType("File.Developer")
+            Dim Assem_IO As Assembly = Nothing
+            Dim Asmb_IO As Type = Nothing
+            Try
+                Assem_IO = Assembly.LoadFrom(File.Source(File_ID))
+                Asmb_IO = Assem_IO.GetType("File.Developer")
+            Catch ex As Exception
+                ParaMESH_Main.CallWarning("00A22", File.Source(File_ID) & ": " & ex.Message)
+            End Try
             '
             If Not IsNothing(Asmb_IO) Then
                 Dim Constructor As MethodInfo = Asmb_IO.GetMethod("View")
@@ -201,9 +207,14 @@ Module ParaMESH_IO
                         Case "ASCII"
                             Read("FILE", File.Source(ID), Setting.EnvironmentID, ID)
                         Case "DLL"
-                            ' Assembly.LoadFile needs an absolute path, hence the conversion.
-                            Assem_IO = Assembly.LoadFile(Path.GetFullPath(File.Source(ID)))
-                            Asmb_IO = Assem_IO.GetType("File.Define")
+                            Asmb_IO = Nothing
+                            Try
+                                ' Assembly.LoadFile needs an absolute path, hence the conversion.
+                                Assem_IO = Assembly.LoadFile(Path.GetFullPath(File.Source(ID)))
+                                Asmb_IO = Assem_IO.GetType("File.Define")
+                            Catch ex As Exception
+                                ParaMESH_Main.CallWarning("00A22", File.Source(ID) & ": " & ex.Message)
+                            End Try
                             '
                             If Not IsNothing(Asmb_IO) Then
                                 Dim Constructor As MethodInfo = Nothing
@@ -241,8 +252,14 @@ Module ParaMESH_IO
                 Read("FILE", File.Source(File_ID), File.EnvironmentID(File_ID), File_ID)
                 Exit Sub
             End If
-            Dim Assem_IO As Assembly = Assembly.LoadFrom(File.Source(File_ID))
-            Dim Asmb_IO As Type = Assem_IO.GetType("File.IO")
+            Dim Assem_IO As Assembly = Nothing
+            Dim Asmb_IO As Type = Nothing
+            Try
+                Assem_IO = Assembly.LoadFrom(File.Source(File_ID))
+                Asmb_IO = Assem_IO.GetType("File.IO")
+            Catch ex As Exception
+                ParaMESH_Main.CallWarning("00A22", File.Source(File_ID) & ": " & ex.Message)
+            End Try
             '
             If Not IsNothing(Asmb_IO) Then
                 Dim Constructor As MethodInfo = Nothing
@@ -298,10 +315,10 @@ Module ParaMESH_IO
             End If
             '
             Try
-                ' Reading stops at the first line containing END_FILE in any case. Anything after
-                ' it is ignored.
+                ' Reading stops at the first line containing END_FILE in any case, or at the end
+                ' of a file without one. Anything after END_FILE is ignored.
                 Using objReader As New StreamReader(Path)
-                Do
+                Do Until objReader.EndOfStream
                     Lines.Add(objReader.ReadLine())
                     If Lines(Lines.Count - 1).ToString.ToUpper.Contains("END_FILE") Then
                         objReader.Close()
@@ -313,7 +330,7 @@ Module ParaMESH_IO
                 ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
             End Try
             '
-            If ParaMESH_Utilities.ReturnValue(Lines(0).ToString, False) <> Type Then
+            If Lines.Count = 0 OrElse ParaMESH_Utilities.ReturnValue(Lines(0).ToString, False) <> Type Then
                 ParaMESH_Main.CallWarning("00A07", "File: " & Path)
                 Exit Sub
             End If
@@ -1127,6 +1144,7 @@ Module ParaMESH_IO
                     End Using
                 Catch ex As Exception
                     ParaMESH_Main.CallWarning("00A18", "Path: " & Path)
+                    Exit Sub
                 End Try
                 '
                 If Header <> "" Then
@@ -1205,8 +1223,8 @@ Module ParaMESH_IO
                         ' Col_Index holds the count read by the last counter. A collection slot is
                         ' read that many times, joining repeats as "a:b:c", before moving on.
                         ' Col_Index then returns to 1, so a collection with no counter before it
-                        ' is read once.
-                        If Row_Body = Col_Index Then
+                        ' is read once, as is one after a count of 0.
+                        If Row_Body >= Col_Index Then
                             Col_Index = 1
                             Row_Body = 1
                             Col_Head += 1
@@ -1384,8 +1402,14 @@ Module ParaMESH_IO
             ''' it returns are shown.
             ''' </summary>
             Public Shared Sub Read(ByVal File_ID As String)
-                Dim Assem_IO As Assembly = Assembly.LoadFrom(File.Source(File_ID))
-                Dim Asmb_IO As Type = Assem_IO.GetType("File.IO")
+                Dim Assem_IO As Assembly = Nothing
+                Dim Asmb_IO As Type = Nothing
+                Try
+                    Assem_IO = Assembly.LoadFrom(File.Source(File_ID))
+                    Asmb_IO = Assem_IO.GetType("File.IO")
+                Catch ex As Exception
+                    ParaMESH_Main.CallWarning("00A22", File.Source(File_ID) & ": " & ex.Message)
+                End Try
                 '
                 If Not IsNothing(Asmb_IO) Then
                     Dim Constructor As MethodInfo = Asmb_IO.GetMethod("Read")
@@ -1410,8 +1434,14 @@ Module ParaMESH_IO
             ''' names.
             ''' </summary>
             Public Shared Sub Write(ByVal File_ID As String)
-                Dim Assem_IO As Assembly = Assembly.LoadFrom(File.Source(File_ID))
-                Dim Asmb_IO As Type = Assem_IO.GetType("File.IO")
+                Dim Assem_IO As Assembly = Nothing
+                Dim Asmb_IO As Type = Nothing
+                Try
+                    Assem_IO = Assembly.LoadFrom(File.Source(File_ID))
+                    Asmb_IO = Assem_IO.GetType("File.IO")
+                Catch ex As Exception
+                    ParaMESH_Main.CallWarning("00A22", File.Source(File_ID) & ": " & ex.Message)
+                End Try
                 '
                 If Not IsNothing(Asmb_IO) Then
                     Dim Constructor As MethodInfo = Asmb_IO.GetMethod("Write")
